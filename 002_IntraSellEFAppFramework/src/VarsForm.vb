@@ -1,0 +1,23 @@
+Imports IntraSell_EF
+Imports Microsoft.EntityFrameworkCore
+
+Public Class VarsForm
+    Private connString = My.Resources.intrasell_daten_2_ConnectionString
+    Dim context As IntraSellContext = New IntraSellContext(connString)
+
+    Private Sub VarsForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Local holds only tracked rows, so without Load the grid starts empty.
+        context.Vars.Load()
+
+        ' The list passes grid adds, edits and deletes to the context for SaveChanges.
+        Dim varListe = context.Vars.Local.ToBindingList()
+        VarsBindingSource.DataSource = varListe
+
+        ParentBindingNavigator.BindingSource = VarsBindingSource
+        AddHandler BindingNavigatorSaveItem.Click, AddressOf BindingNavigatorSaveItem_Click2
+    End Sub
+
+    Private Sub BindingNavigatorSaveItem_Click2(sender As Object, e As EventArgs)
+        context.SaveChanges()
+    End Sub
+End Class

@@ -1,0 +1,46 @@
+Imports System.Data.Entity
+Imports IntraSell_EF
+
+Public Class Vorgang
+
+    Dim connString As Object = My.Resources.Resources.intrasell_daten_2_ConnectionString
+    Dim context As New IntraSellContext(CStr(connString))
+    Dim aktuellerVorgang As IntraSell_EF.Vorgang
+
+
+    Private Sub Vorgang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        aktuellerVorgang = VorgangRepository.LadeVorgang(context, "AU", 10094)
+
+    End Sub
+
+
+    Private Sub ButtonLade_Click(sender As Object, e As EventArgs) Handles ButtonLade.Click
+
+        ' This only binds the order loaded at startup and does not read the database again.
+        VorgangBindingSource.DataSource = aktuellerVorgang
+        ArtikelnBindingSource.DataSource = aktuellerVorgang.Positionen
+
+    End Sub
+
+    Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
+        ' This one form-wide context writes every tracked edit made through the bindings.
+        context.SaveChanges()
+    End Sub
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+
+        Dim newItem As New IntraSell_EF.VorgangArtikel()
+
+        ' The new Id is the current line count plus one, so three lines give Id 4.
+        newItem.Id = aktuellerVorgang.Positionen.Count + 1
+        newItem.Typ = aktuellerVorgang.Typ
+        newItem.Nummer = aktuellerVorgang.Nummer
+        newItem.ArtNr = 1
+        newItem.Bezeichnung = "BLA"
+        newItem.Preis_Brutto = 123
+
+        ArtikelnBindingSource.Add(newItem)
+
+    End Sub
+End Class

@@ -1,0 +1,16 @@
+Imports IntraSell_EF
+
+Public Class Vorgangliste
+    Dim connString = My.Resources.intrasell_daten_2_ConnectionString
+    Dim context As New IntraSellContext(connString)
+
+    Private Sub Vorgangliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        ' ToList runs the query once; the grid then shows this in-memory snapshot.
+        Dim ListVorgaenge = (From v In VorgangRepository.ListVorgang(context)).ToList
+
+        BindingSourceVorgaenge.DataSource = ListVorgaenge
+
+
+    End Sub
+End Class

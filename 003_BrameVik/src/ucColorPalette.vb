@@ -1,0 +1,29 @@
+Public Class ucColorPalette
+
+    Public Property SelectedColor As Color = Nothing
+
+    ''' <summary>
+    ''' The background image is stretched, so client coordinates are scaled to bitmap pixels. With a
+    ''' 288-pixel-wide image in a 144-pixel box, the factor is 2, and a click at X=50 reads pixel
+    ''' 100.
+    ''' </summary>
+    Private Sub PictureBoxPalette_MouseClick(sender As Object, e As MouseEventArgs) Handles PictureBoxPalette.MouseClick
+
+        Dim bitMap As Bitmap = CType(PictureBoxPalette.BackgroundImage, Bitmap)
+        Dim widthFactor As Single = 1.0F * bitMap.Width / PictureBoxPalette.ClientSize.Width
+        Dim heightFactor As Single = 1.0F * bitMap.Height / PictureBoxPalette.ClientSize.Height
+
+        LabelColor.BackColor = bitMap.GetPixel(CInt(widthFactor * e.X), CInt(heightFactor * e.Y))
+        SelectedColor = LabelColor.BackColor
+        ButtonFertig.Enabled = SelectedColor <> Nothing
+
+    End Sub
+
+    ''' <summary>
+    ''' Clicking Fertig clears SelectedColor and disables the button until the next palette click.
+    ''' </summary>
+    Private Sub ButtonFertig_Click(sender As Object, e As EventArgs) Handles ButtonFertig.Click
+        SelectedColor = Nothing
+        ButtonFertig.Enabled = SelectedColor <> Nothing
+    End Sub
+End Class

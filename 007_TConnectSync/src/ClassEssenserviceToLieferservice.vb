@@ -1,0 +1,216 @@
+Imports Newtonsoft.Json.Linq
+Imports IntraSell_DLL
+Imports System.IO
+Imports Newtonsoft.Json
+Imports System.Globalization
+
+Public Class ClassEssenserviceToLieferservice
+
+    Private geladeneDataien As List(Of String) = New List(Of String)
+
+    Public Sub Convert(targetFolder As String, inputJSON As String)
+        Try
+
+            ModuleLog.WriteLog("Essenservice convert JSON to files in " + targetFolder)
+
+            Dim Serializer As JsonSerializer = New JsonSerializer()
+
+            Dim objekt As JObject = JsonConvert.DeserializeObject(File.ReadAllText(inputJSON))
+
+            Dim bestellungen As JArray = objekt.GetValue("orders")
+
+            For Each order As JObject In bestellungen
+
+                Dim order_template As String = File.ReadAllText("empty_lieferservice_template.xml")
+
+                Dim orderKey As String = order("orderKey")
+
+                Dim zieldatei As String = targetFolder + "\" + orderKey + ".xml"
+
+                Dim zielordnerVoll As String = Path.GetFullPath(targetFolder + "\")
+                Dim zieldateiVoll As String = Path.GetFullPath(zieldatei)
+                If Not zieldateiVoll.StartsWith(zielordnerVoll, StringComparison.OrdinalIgnoreCase) Then
+                    ModuleLog.WriteLog("Mjam ungueltiger orderKey " + orderKey)
+                    Continue For
+                End If
+
+                If geladeneDataien.Contains(zieldatei) Then
+                    Continue For
+                End If
+
+                geladeneDataien.Add(zieldatei)
+
+                Dim test As JObject = order
+
+                order_template = order_template.Replace("@restaurantid", order("restaurantId"))
+                order_template = order_template.Replace("@newcustomer", "true")
+                order_template = order_template.Replace("@source", order("platform"))
+                order_template = order_template.Replace("@paymentreference", "")
+                order_template = order_template.Replace("@paymentmethod", order("paymentMethod"))
+                order_template = order_template.Replace("@paysexact", "true")
+                order_template = order_template.Replace("@alternativeamount", "0")
+                order_template = order_template.Replace("@electronicallypaid", CStr(order("paymentMethod")).Contains("Online"))
+                order_template = order_template.Replace("@customerbusinessname", order("customer")("company"))
+                order_template = order_template.Replace("@customername", order("customer")("name"))
+                order_template = order_template.Replace("@firstname", "")
+                order_template = order_template.Replace("@lastname", "")
+                order_template = order_template.Replace("@customertelephone", order("customer")("phoneNumber"))
+
+                order_template = order_template.Replace("@deliveryarea", order("customer")("extraAddressInfo"))
+                order_template = order_template.Replace("@postcode", order("customer")("postalCode"))
+                order_template = order_template.Replace("@city", order("customer")("city"))
+                order_template = order_template.Replace("@street", order("customer")("street"))
+                order_template = order_template.Replace("@housenumber", order("customer")("streetNumber"))
+                order_template = order_template.Replace("@entrance", order("customer")("building"))
+                order_template = order_template.Replace("@stock", order("customer")("floor"))
+                order_template = order_template.Replace("@door", order("customer")("door"))
+                order_template = order_template.Replace("@customerremarks", order("remark"))
+
+                Dim items As String = ""
+
+                For Each produkt As JToken In order("products")
+                    Dim produkt_template As String = "<product>
+<productid>@product_productid</productid>
+<number>@product_number</number>
+<name><![CDATA[@product_name]]></name>
+<price>@product_price</price>
+<categoryname><![CDATA[@product_categoryname]]></categoryname>
+<sidedishesinfo>
+@sidedishes
+</sidedishesinfo>
+</product>
+"
+                    produkt_template = produkt_template.Replace("@product_productid", produkt("name"))
+                    produkt_template = produkt_template.Replace("@product_number", produkt("count"))
+                    produkt_template = produkt_template.Replace("@product_name", produkt("name"))
+                    produkt_template = produkt_template.Replace("@product_price", produkt("price"))
+                    produkt_template = produkt_template.Replace("@product_categoryname", produkt("category"))
+
+                    Dim sideDishes As String = ""
+
+                    If produkt("modifiers") IsNot Nothing Then
+                        For Each sideDish As JToken In produkt("sideDishes")
+
+                            Dim sideDishTemp As String = "  <sidedish>
+    <id></id>
+    <name><![CDATA[@sidedish_name]]></name>
+    <price>@sidedish_price</price>
+  </sidedish>"
+
+
+                            sideDishTemp = sideDishTemp.Replace("@sidedish_name", sideDish("name"))
+                            sideDishTemp = sideDishTemp.Replace("@sidedish_price", sideDish("price"))
+                            sideDishes += sideDishTemp
+
+                        Next
+                    End If
+
+                    produkt_template = produkt_template.Replace("@sidedishes", sideDishes)
+
+                    items += produkt_template
+                Next
+
+
+                Dim fees As JToken = order("fees")
+                If fees IsNot Nothing Then
+
+                    For Each fee As JToken In order("fees")
+
+                        Dim fee_template As String = "<product>
+<productid>@product_productid</productid>
+<number>@product_number</number>
+<name><![CDATA[@product_name]]></name>
+<price>@product_price</price>
+<categoryname><![CDATA[@product_categoryname]]></categoryname>
+</product>
+"
+
+                        fee_template = fee_template.Replace("@product_productid", fee("name"))
+                        fee_template = fee_template.Replace("@product_number", 1)
+                        fee_template = fee_template.Replace("@product_name", fee("name"))
+                        fee_template = fee_template.Replace("@product_price", fee("value"))
+                        fee_template = fee_template.Replace("@product_categoryname", Systems.mjam.ToString)
+
+                        items += fee_template
+                    Next
+
+                End If
+
+                Dim discounts As JToken = order("discounts")
+                If discounts IsNot Nothing Then
+
+
+                    For Each discount As JToken In order("discounts")
+
+                        Dim discount_template As String = "<product>
+<productid>@product_productid</productid>
+<number>@product_number</number>
+<name><![CDATA[@product_name]]></name>
+<price>@product_price</price>
+<categoryname><![CDATA[@product_categoryname]]></categoryname>
+</product>
+"
+
+                        discount_template = discount_template.Replace("@product_productid", discount("name"))
+                        discount_template = discount_template.Replace("@product_number", 1)
+                        discount_template = discount_template.Replace("@product_name", discount("name"))
+                        discount_template = discount_template.Replace("@product_price", discount("value"))
+                        discount_template = discount_template.Replace("@product_categoryname", Systems.mjam.ToString)
+
+                        items += discount_template
+                    Next
+
+                End If
+
+
+                order_template = order_template.Replace("@products", items)
+
+                order_template = order_template.Replace("@subtotal", order("totalPrice"))
+                order_template = order_template.Replace("@deliverycosts", 0)
+                order_template = order_template.Replace("@totalDiscount", order("totalDiscount"))
+                order_template = order_template.Replace("@total", order("totalPrice"))
+
+                Dim requestedDeliveryTime As JToken = order("requestedDeliveryTime")
+
+                Dim deliveryTime As DateTime = TimestampToDate(order("requestedDeliveryTime"))
+                order_template = order_template.Replace("@deliverytime", deliveryTime)
+                order_template = order_template.Replace("@orderdate", TimestampToDate(order("orderDate")))
+
+                order_template = order_template.Replace("@delivery", order("orderType") = "lieferung")
+
+
+                If Not File.Exists(zieldatei) Then
+                    ModuleLog.WriteLog("Mjam Create File " + zieldatei)
+
+                    File.WriteAllText(zieldatei, order_template)
+                Else
+                    ModuleLog.WriteLog("File exists " + zieldatei)
+                End If
+
+            Next
+
+        Catch ex As Exception
+            ModuleLog.WriteLog("Mjam Fehler beim lesen der Datei " + ex.Message)
+            ModuleLog.WriteLog("Mjam " + ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Public Shared Function TimestampToDate(jToken As String) As DateTime
+        Try
+            If jToken = "ASAP" Then
+                Return Now()
+            Else
+                Return (DateTime.SpecifyKind(DateTime.ParseExact("19700101", "yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture), DateTimeKind.Utc).AddMilliseconds(Clean(jToken))).ToLocalTime
+            End If
+        Catch ex As Exception
+            ModuleLog.WriteLog("Mjam TimestampToDate  " + ex.Message)
+            Return Now()
+        End Try
+
+    End Function
+
+    Public Shared Function Clean(s As String)
+        Return s.Replace("{", "").Replace("}", "")
+    End Function
+End Class
