@@ -77,6 +77,7 @@ namespace IntraSell_DLL.Printing
             this.CHARMAP_POS_ = new string[] { "\x00c4", "[", "\x00d6", @"\", "\x00dc", "]", "\x00e4", "{", "\x00f6", "|", "\x00fc", "}", "\x00df", "~" };
             this.CHARMAP_POS = new string[] { "\x00c4", Conversions.ToString(Strings.Chr(0x8e)), "\x00d6", Conversions.ToString(Strings.Chr(0x99)), "\x00dc", Conversions.ToString(Strings.Chr(0x9a)), "\x00e4", Conversions.ToString(Strings.Chr(0x84)), "\x00f6", Conversions.ToString(Strings.Chr(0x94)), "\x00fc", Conversions.ToString(Strings.Chr(0x81)), "\x00df", Conversions.ToString(Strings.Chr(0x9f)) };
             this.connString = cString;
+            this.conn = new OleDbConnection(cString);
             this.HW_CONFIG = hw_conf;
             new AppSettingsReader();
         }
@@ -93,6 +94,7 @@ namespace IntraSell_DLL.Printing
             this.CHARMAP_POS_ = new string[] { "\x00c4", "[", "\x00d6", @"\", "\x00dc", "]", "\x00e4", "{", "\x00f6", "|", "\x00fc", "}", "\x00df", "~" };
             this.CHARMAP_POS = new string[] { "\x00c4", Conversions.ToString(Strings.Chr(0x8e)), "\x00d6", Conversions.ToString(Strings.Chr(0x99)), "\x00dc", Conversions.ToString(Strings.Chr(0x9a)), "\x00e4", Conversions.ToString(Strings.Chr(0x84)), "\x00f6", Conversions.ToString(Strings.Chr(0x94)), "\x00fc", Conversions.ToString(Strings.Chr(0x81)), "\x00df", Conversions.ToString(Strings.Chr(0x9f)) };
             this.connString = cString;
+            this.conn = new OleDbConnection(cString);
             this.HW_CONFIG = hw_conf;
             this.logoImage = logoImg;
             new AppSettingsReader();
