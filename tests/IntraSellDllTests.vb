@@ -75,7 +75,7 @@ Public Class IntraSellDllTests
         Assert.Null(vorgang.GetVorgangEigenschaft("AU", "1", "Zustellzeit"))
         vorgang.SetVorgangEigenschaft("AU", "1", "Zustellzeit", "18:00")
         vorgang.SetVorgangEigenschaft("AU", "1", "Zustellzeit", "19:00")
-        Assert.Equal("19:00", TestDb.Conn.vorgang.GetVorgangEigenschaft("AU", "1", "Zustellzeit"))
+        Assert.Equal("19:00", BrameVik.ModuleGlobal.intrasell.vorgang.GetVorgangEigenschaft("AU", "1", "Zustellzeit"))
     End Sub
 
     <Fact>

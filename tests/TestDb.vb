@@ -7,7 +7,6 @@ Imports Xunit
 Public Module TestDb
     Public Const Server As String = "server=localhost;user id=intrasell;password=intrasell;persistsecurityinfo=True"
     Public ReadOnly DbConnString As String = Server & ";database=intrasell_test"
-    Public Conn As New IntraSellConn
     Private ready As Boolean
 
     Public Sub Exec(sql As String, Optional connString As String = Nothing)
@@ -17,12 +16,22 @@ Public Module TestDb
         End Using
     End Sub
 
+    ''' <summary>The control of that name on the form.</summary>
+    Public Function Ctl(Of T As Control)(parent As Control, name As String) As T
+        Return CType(parent.Controls.Find(name, True).Single(), T)
+    End Function
+
+    ''' <summary>Clicks a control as the user does (a check box toggles first).</summary>
+    Public Sub Click(c As Control)
+        c.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
     Public Sub Use()
         If Not ready Then
             Exec("DROP DATABASE IF EXISTS intrasell_test; CREATE DATABASE intrasell_test", Server)
             ready = True
         End If
-        Conn.Init(DbConnString)
+        BrameVik.ModuleGlobal.SetConnection(DbConnString)
         ClassDBUpgrade.ProcessAllSQLFilesStatic()
     End Sub
 End Module

@@ -129,18 +129,18 @@ Public Class PopUp
     ''' on.
     ''' </summary>
     Public Sub RequestCommandsNow()
-        RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.neu, .Typ = Typ, .Nummer = Nummer})
+        ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.neu, .Typ = Typ, .Nummer = Nummer})
 
         Dim sofortDRUCKEN As Boolean = FunctionsVars.VarValue_Default("ONLINE_ORDERS_SOFORT_DRUCKEN", "true")
         cbSofortDruck.Checked = sofortDRUCKEN
         If sofortDRUCKEN Then
-            RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.print, .Typ = Typ, .Nummer = Nummer})
+            ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.print, .Typ = Typ, .Nummer = Nummer})
         End If
 
         Dim sofortABSCHLIESSEN As Boolean = FunctionsVars.VarValue_Default("ONLINE_ORDERS_SOFORT_ABSCHLIESSEN", False)
         cbSofortAbschliessen.Checked = sofortABSCHLIESSEN
         If sofortABSCHLIESSEN Then
-            RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.abschliessen, .Typ = Typ, .Nummer = Nummer})
+            ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.abschliessen, .Typ = Typ, .Nummer = Nummer})
         End If
     End Sub
 
@@ -155,12 +155,12 @@ Public Class PopUp
         Dim sofortABSCHLIESSENnachZeit As Boolean = FunctionsVars.VarValue_Default("ONLINE_ORDERS_SOFORT_ABSCHLIESSEN_NACH_ZEIT", True)
         cbSofortAbschliessenNachZeit.Checked = sofortABSCHLIESSENnachZeit
         If sofortABSCHLIESSENnachZeit Then
-            RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.abschliessen, .Typ = Typ, .Nummer = Nummer})
+            ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.abschliessen, .Typ = Typ, .Nummer = Nummer})
         End If
     End Sub
 
     Private Sub ButtonAnsehen_Click(sender As Object, e As EventArgs) Handles ButtonAnsehen.Click
-        RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.open, .Typ = Typ, .Nummer = Nummer})
+        ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.open, .Typ = Typ, .Nummer = Nummer})
     End Sub
 
     Private Sub ButtonAbbrechen_Click(sender As Object, e As EventArgs) Handles ButtonAbbrechen.Click
@@ -169,7 +169,7 @@ Public Class PopUp
     End Sub
 
     Private Sub ButtonPrint_Click(sender As Object, e As EventArgs) Handles ButtonPrint.Click
-        RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.print, .Typ = Typ, .Nummer = Nummer})
+        ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.print, .Typ = Typ, .Nummer = Nummer})
     End Sub
 
     Private Sub Button15Min_Click(sender As Object, e As EventArgs) Handles Button15Min.Click
