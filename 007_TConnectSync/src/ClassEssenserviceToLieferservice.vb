@@ -42,29 +42,29 @@ Public Class ClassEssenserviceToLieferservice
 
                 Dim test As JObject = order
 
-                order_template = order_template.Replace("@restaurantid", order("restaurantId"))
+                order_template = order_template.Replace("@restaurantid", CStr(order("restaurantId")))
                 order_template = order_template.Replace("@newcustomer", "true")
-                order_template = order_template.Replace("@source", order("platform"))
+                order_template = order_template.Replace("@source", CStr(order("platform")))
                 order_template = order_template.Replace("@paymentreference", "")
-                order_template = order_template.Replace("@paymentmethod", order("paymentMethod"))
+                order_template = order_template.Replace("@paymentmethod", CStr(order("paymentMethod")))
                 order_template = order_template.Replace("@paysexact", "true")
                 order_template = order_template.Replace("@alternativeamount", "0")
                 order_template = order_template.Replace("@electronicallypaid", CStr(order("paymentMethod")).Contains("Online"))
-                order_template = order_template.Replace("@customerbusinessname", order("customer")("company"))
-                order_template = order_template.Replace("@customername", order("customer")("name"))
+                order_template = order_template.Replace("@customerbusinessname", CStr(order("customer")("company")))
+                order_template = order_template.Replace("@customername", CStr(order("customer")("name")))
                 order_template = order_template.Replace("@firstname", "")
                 order_template = order_template.Replace("@lastname", "")
-                order_template = order_template.Replace("@customertelephone", order("customer")("phoneNumber"))
+                order_template = order_template.Replace("@customertelephone", CStr(order("customer")("phoneNumber")))
 
-                order_template = order_template.Replace("@deliveryarea", order("customer")("extraAddressInfo"))
-                order_template = order_template.Replace("@postcode", order("customer")("postalCode"))
-                order_template = order_template.Replace("@city", order("customer")("city"))
-                order_template = order_template.Replace("@street", order("customer")("street"))
-                order_template = order_template.Replace("@housenumber", order("customer")("streetNumber"))
-                order_template = order_template.Replace("@entrance", order("customer")("building"))
-                order_template = order_template.Replace("@stock", order("customer")("floor"))
-                order_template = order_template.Replace("@door", order("customer")("door"))
-                order_template = order_template.Replace("@customerremarks", order("remark"))
+                order_template = order_template.Replace("@deliveryarea", CStr(order("customer")("extraAddressInfo")))
+                order_template = order_template.Replace("@postcode", CStr(order("customer")("postalCode")))
+                order_template = order_template.Replace("@city", CStr(order("customer")("city")))
+                order_template = order_template.Replace("@street", CStr(order("customer")("street")))
+                order_template = order_template.Replace("@housenumber", CStr(order("customer")("streetNumber")))
+                order_template = order_template.Replace("@entrance", CStr(order("customer")("building")))
+                order_template = order_template.Replace("@stock", CStr(order("customer")("floor")))
+                order_template = order_template.Replace("@door", CStr(order("customer")("door")))
+                order_template = order_template.Replace("@customerremarks", CStr(order("remark")))
 
                 Dim items As String = ""
 
@@ -80,11 +80,11 @@ Public Class ClassEssenserviceToLieferservice
 </sidedishesinfo>
 </product>
 "
-                    produkt_template = produkt_template.Replace("@product_productid", produkt("name"))
-                    produkt_template = produkt_template.Replace("@product_number", produkt("count"))
-                    produkt_template = produkt_template.Replace("@product_name", produkt("name"))
-                    produkt_template = produkt_template.Replace("@product_price", produkt("price"))
-                    produkt_template = produkt_template.Replace("@product_categoryname", produkt("category"))
+                    produkt_template = produkt_template.Replace("@product_productid", CStr(produkt("name")))
+                    produkt_template = produkt_template.Replace("@product_number", CStr(produkt("count")))
+                    produkt_template = produkt_template.Replace("@product_name", CStr(produkt("name")))
+                    produkt_template = produkt_template.Replace("@product_price", CStr(produkt("price")))
+                    produkt_template = produkt_template.Replace("@product_categoryname", CStr(produkt("category")))
 
                     Dim sideDishes As String = ""
 
@@ -98,8 +98,8 @@ Public Class ClassEssenserviceToLieferservice
   </sidedish>"
 
 
-                            sideDishTemp = sideDishTemp.Replace("@sidedish_name", sideDish("name"))
-                            sideDishTemp = sideDishTemp.Replace("@sidedish_price", sideDish("price"))
+                            sideDishTemp = sideDishTemp.Replace("@sidedish_name", CStr(sideDish("name")))
+                            sideDishTemp = sideDishTemp.Replace("@sidedish_price", CStr(sideDish("price")))
                             sideDishes += sideDishTemp
 
                         Next
@@ -125,10 +125,10 @@ Public Class ClassEssenserviceToLieferservice
 </product>
 "
 
-                        fee_template = fee_template.Replace("@product_productid", fee("name"))
+                        fee_template = fee_template.Replace("@product_productid", CStr(fee("name")))
                         fee_template = fee_template.Replace("@product_number", 1)
-                        fee_template = fee_template.Replace("@product_name", fee("name"))
-                        fee_template = fee_template.Replace("@product_price", fee("value"))
+                        fee_template = fee_template.Replace("@product_name", CStr(fee("name")))
+                        fee_template = fee_template.Replace("@product_price", CStr(fee("value")))
                         fee_template = fee_template.Replace("@product_categoryname", Systems.mjam.ToString)
 
                         items += fee_template
@@ -151,10 +151,10 @@ Public Class ClassEssenserviceToLieferservice
 </product>
 "
 
-                        discount_template = discount_template.Replace("@product_productid", discount("name"))
+                        discount_template = discount_template.Replace("@product_productid", CStr(discount("name")))
                         discount_template = discount_template.Replace("@product_number", 1)
-                        discount_template = discount_template.Replace("@product_name", discount("name"))
-                        discount_template = discount_template.Replace("@product_price", discount("value"))
+                        discount_template = discount_template.Replace("@product_name", CStr(discount("name")))
+                        discount_template = discount_template.Replace("@product_price", CStr(discount("value")))
                         discount_template = discount_template.Replace("@product_categoryname", Systems.mjam.ToString)
 
                         items += discount_template
@@ -165,10 +165,10 @@ Public Class ClassEssenserviceToLieferservice
 
                 order_template = order_template.Replace("@products", items)
 
-                order_template = order_template.Replace("@subtotal", order("totalPrice"))
+                order_template = order_template.Replace("@subtotal", CStr(order("totalPrice")))
                 order_template = order_template.Replace("@deliverycosts", 0)
-                order_template = order_template.Replace("@totalDiscount", order("totalDiscount"))
-                order_template = order_template.Replace("@total", order("totalPrice"))
+                order_template = order_template.Replace("@totalDiscount", CStr(order("totalDiscount")))
+                order_template = order_template.Replace("@total", CStr(order("totalPrice")))
 
                 Dim requestedDeliveryTime As JToken = order("requestedDeliveryTime")
 

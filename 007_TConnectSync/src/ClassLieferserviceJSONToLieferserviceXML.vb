@@ -21,7 +21,7 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
         Dim resultFilelist As New List(Of String)
 
         Try
-            ModuleLog.WriteLog("Lieferservice POSAPI convert JSON to file in " + targetFolder)
+            IntraSell_DLL.ModuleLog.WriteLog("Lieferservice POSAPI convert JSON to file in " + targetFolder)
 
             Dim serializer = New Newtonsoft.Json.JsonSerializer()
 
@@ -45,7 +45,7 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
 
 
             Catch ex As Exception
-                ModuleLog.WriteLog("Lieferservice POSAPI Fehler beim lesen der HungryLama Datei " & ex.Message)
+                IntraSell_DLL.ModuleLog.WriteLog("Lieferservice POSAPI Fehler beim lesen der HungryLama Datei " & ex.Message)
             End Try
 
             If jsonstring.Contains("orders") Then
@@ -68,8 +68,8 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
 
 
         Catch ex As Exception
-            ModuleLog.WriteLog("Lieferservice POSAPI Fehler beim lesen der Datei " & ex.Message)
-            ModuleLog.WriteLog("Lieferservice POSAPI " & ex.StackTrace)
+            IntraSell_DLL.ModuleLog.WriteLog("Lieferservice POSAPI Fehler beim lesen der Datei " & ex.Message)
+            IntraSell_DLL.ModuleLog.WriteLog("Lieferservice POSAPI " & ex.StackTrace)
         End Try
 
         Return resultFilelist
@@ -78,7 +78,7 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
 
     Public Function ConvertOrder(ByVal targetFolder As String, order As JObject, system As Systems) As String
         Try
-            ModuleLog.WriteLog(system & " convert JSON to file in " + targetFolder)
+            IntraSell_DLL.ModuleLog.WriteLog(system & " convert JSON to file in " + targetFolder)
 
             Dim result As String
 
@@ -99,7 +99,7 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
             Try
                 File.WriteAllText(debugFile, Newtonsoft.Json.JsonConvert.SerializeObject(order))
             Catch ex As Exception
-                ModuleLog.WriteLog(system & " Fehler beim Erstellen der Debug Datei " & ex.Message)
+                IntraSell_DLL.ModuleLog.WriteLog(system & " Fehler beim Erstellen der Debug Datei " & ex.Message)
             End Try
 
             If geladeneDataien.Contains(targetfile) Then
@@ -266,18 +266,18 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
             End Try
 
             If Not File.Exists(targetfile) Then
-                ModuleLog.WriteLog("Lieferservice POSAPI Create File " & targetfile)
+                IntraSell_DLL.ModuleLog.WriteLog("Lieferservice POSAPI Create File " & targetfile)
 
                 File.WriteAllText(targetfile, result)
             Else
-                ModuleLog.WriteLog("File exists " & targetfile)
+                IntraSell_DLL.ModuleLog.WriteLog("File exists " & targetfile)
             End If
 
             Return targetfile
 
         Catch ex As Exception
-            ModuleLog.WriteLog(system & " Fehler beim Lesen der Datei " & ex.Message)
-            ModuleLog.WriteLog(system & " " & ex.StackTrace)
+            IntraSell_DLL.ModuleLog.WriteLog(system & " Fehler beim Lesen der Datei " & ex.Message)
+            IntraSell_DLL.ModuleLog.WriteLog(system & " " & ex.StackTrace)
         End Try
 
 
@@ -327,7 +327,7 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
                     End If
 
                 Catch ex As Exception
-                    ModuleLog.WriteLog(ex)
+                    IntraSell_DLL.ModuleLog.WriteLog(ex)
                     ModuleMessages.HandleAppError(ex)
                 End Try
 

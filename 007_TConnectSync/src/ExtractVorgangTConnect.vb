@@ -39,7 +39,7 @@ Public Class ExtractVorgangTConnect
     End Sub
     Public Sub LoadFileNonUIThread(filename As String, system As String, interfaceSchnittstelle As InterfaceSchnittstelle, rethrowException As Boolean)
         Try
-            ModuleLog.WriteLog(system & "-> Lade Datei " & filename)
+            IntraSell_DLL.ModuleLog.WriteLog(system & "-> Lade Datei " & filename)
 
             ' The ok and nok paths are built by replacing the "\in\" segment, so a path without it
             ' has nowhere to be moved to.
@@ -52,12 +52,12 @@ Public Class ExtractVorgangTConnect
             If geladeneDataien.Contains(filename) Then
                 Dim okFilepath = filename.Replace("\in\", "\ok\")
                 If File.Exists(okFilepath) Then
-                    ModuleLog.WriteLog(system & "-> Lösche Datei " & filename & ", weil bereits in OK.")
+                    IntraSell_DLL.ModuleLog.WriteLog(system & "-> Lösche Datei " & filename & ", weil bereits in OK.")
                     File.Delete(filename)
                 End If
                 Dim nokFilepath = filename.Replace("\in\", "\nok\")
                 If File.Exists(nokFilepath) Then
-                    ModuleLog.WriteLog(system & "-> Lösche Datei " & filename & ", weil bereits in NOK.")
+                    IntraSell_DLL.ModuleLog.WriteLog(system & "-> Lösche Datei " & filename & ", weil bereits in NOK.")
                     File.Delete(filename)
                 End If
                 Exit Sub
@@ -101,7 +101,7 @@ Public Class ExtractVorgangTConnect
                 'Ich möchte kein Popup-Fenster mehr, denn es erscheint bei Übertragungen die den AuftragsDBID=0 übertragen, obwohl Positionen vorhanden sind.
             End If
 
-            ModuleLog.WriteLog(system & "-> OK " & filename)
+            IntraSell_DLL.ModuleLog.WriteLog(system & "-> OK " & filename)
             Dim okFile = filename.Replace("\in\", "\ok\")
             ' File.Move throws if the target exists, so an older ok copy is removed first.
             If File.Exists(okFile) Then File.Delete(okFile)
@@ -120,7 +120,7 @@ Public Class ExtractVorgangTConnect
                 errorThunderbirdmail &= system & "-> ERROR:" & ex.InnerException.Message
                 errorThunderbirdmail &= system & "-> ERROR:" & ex.InnerException.StackTrace
             End If
-            ModuleLog.WriteLog(errorThunderbirdmail)
+            IntraSell_DLL.ModuleLog.WriteLog(errorThunderbirdmail)
 
             ' A mail failure is only logged, so the file is still moved to nok.
             Try
@@ -131,17 +131,17 @@ Public Class ExtractVorgangTConnect
                 ErrorMailer.SendSync(kundenNotifizierung)
 
             Catch ex2 As Exception
-                ModuleLog.WriteLog(system & "-> ERROR:" & ex2.Message)
+                IntraSell_DLL.ModuleLog.WriteLog(system & "-> ERROR:" & ex2.Message)
             End Try
 
             Try
-                ModuleLog.WriteLog(system & "-> NOK " & filename)
+                IntraSell_DLL.ModuleLog.WriteLog(system & "-> NOK " & filename)
                 ' If a nok file with that name already exists, the move throws, and the file stays
                 ' in the inbox.
                 File.Move(filename, filename.Replace("\in\", "\nok\"))
                 File.Delete(filename)
             Catch ex2 As Exception
-                ModuleLog.WriteLog(system & "-> ERROR:" & ex2.Message)
+                IntraSell_DLL.ModuleLog.WriteLog(system & "-> ERROR:" & ex2.Message)
             End Try
 
             ' The exception is rethrown only after logging, mailing and moving.

@@ -25,7 +25,7 @@ Public Class ImportAuftragListener
     ''' </summary>
     Public Sub CommandRequestHandler(ByVal cmd As IntraSellCommand)
         Try
-            ModuleLog.WriteLog("CommandRequestHandler cmd: " & cmd.Serialize)
+            IntraSell_DLL.ModuleLog.WriteLog("CommandRequestHandler cmd: " & cmd.Serialize)
             ' A command must match both by type and by its command value; anything else
             ' returns without logging beyond the first line.
             If TypeOf (cmd) Is IntraSellVorgangInfoCommand Or TypeOf (cmd) Is IntraSellVorgangStatusCommand Then
@@ -45,8 +45,8 @@ Public Class ImportAuftragListener
             End If
 
         Catch ex As Exception
-            ModuleLog.WriteLog("CommandRequestHandler Fehler: " & ex.Message)
-            ModuleLog.WriteLog(ex)
+            IntraSell_DLL.ModuleLog.WriteLog("CommandRequestHandler Fehler: " & ex.Message)
+            IntraSell_DLL.ModuleLog.WriteLog(ex)
         End Try
     End Sub
     Private Sub HandleInfoCommand(ByVal cmd As IntraSellVorgangInfoCommand)
@@ -102,7 +102,7 @@ Public Class ImportAuftragListener
         Dim VorgangInBearbeitung As New VorgangInBearbeitung(cmd.Typ, cmd.Nummer)
         Dim responseorigin As String = Nothing
         If woher IsNot Nothing Then responseorigin = woher.Split(":"c)(0)
-        If Command.ToLower.Equals((IntraSellCommands.VorgangStatus).ToString.ToLower) Then
+        If cmd.command.ToString.ToLower.Equals((IntraSellCommands.VorgangStatus).ToString.ToLower) Then
             If woher IsNot Nothing Then
                 If woher.Contains(Systems.tconnect.ToString & ":orderid:") Then
                     ' Lieferservice confirm schon durch prgMain

@@ -31,7 +31,7 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
         InitializeComponent()
     End Sub
 
-    Public Sub Lade()
+    Public Sub Lade() Implements InterfaceSchnittstelle.Lade
         Try
             ' The start panel gets the same instance number before loading, so both use the same
             ' key suffix.
@@ -250,7 +250,7 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
         FileImportCheck()
     End Sub
 
-    Public Sub FileImportCheck()
+    Public Sub FileImportCheck() Implements InterfaceSchnittstelle.FileImportCheck
         Try
 
             ' Files are only imported while the panel is active. Otherwise the label shows that
@@ -345,7 +345,7 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
 
     Public Sub FileNOKCheck() Implements InterfaceSchnittstelle.FileNOKCheck
 
-        Dim FileHandler As New NOKHandler(settings.Read("mjam_in"))
+        Dim FileHandler As New NOKHandler(settings.Read("mjam_in" & InstanzNr))
         FileHandler.FileNOKCheck()
     End Sub
 End Class

@@ -1,0 +1,4 @@
+''' <summary>Platform tab; its order pick-up follows in the platform tabs' issue.</summary>
+Public Class ucHungryLama
+    Inherits ucMaged
+End Class
