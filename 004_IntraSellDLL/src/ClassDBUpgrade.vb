@@ -7,7 +7,7 @@ Namespace IntraSell_DLL
 ''' </summary>
 Public Class ClassDBUpgrade
     Public Shared Function SqlFolder() As String
-        Return IO.Path.Combine(If(String.IsNullOrEmpty(appPath), AppDomain.CurrentDomain.BaseDirectory, appPath), "sql")
+        Return IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sql")
     End Function
 
     ''' <summary>Runs every file; throws when a file fails.</summary>

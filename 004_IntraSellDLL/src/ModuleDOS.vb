@@ -7,6 +7,8 @@ Public Module ModuleDOS
     Public Function ListFilesInFolder(ByVal folder As String, ByVal recursive As Boolean, ByVal extension As String) As String()
         If Not IO.Directory.Exists(folder) Then Return Nothing
         Dim files = IO.Directory.GetFiles(folder, "*", If(recursive, IO.SearchOption.AllDirectories, IO.SearchOption.TopDirectoryOnly))
+        ' Paths written the Windows way (under Mono's MONO_IOMAP) keep their backslashes.
+        If folder.Contains("\") Then files = files.Select(Function(f) folder & f.Substring(folder.Length).Replace(IO.Path.DirectorySeparatorChar, "\"c)).ToArray()
         Return files.Where(Function(f) String.Equals(IO.Path.GetExtension(f).TrimStart("."c), extension, StringComparison.OrdinalIgnoreCase)).ToArray()
     End Function
 End Module

@@ -46,7 +46,10 @@ Public Class ucLieferservice
         CheckBoxAktiv.Checked = IsAktiv()
         Dim folderIn = settings.Read(Key("in"))
         TextBoxFolderIn.Text = folderIn
-        If Not String.IsNullOrEmpty(folderIn) Then Directory.CreateDirectory(folderIn)
+        If String.IsNullOrEmpty(folderIn) Then Exit Sub
+        For Each ordner In {folderIn, folderIn.Replace("\in", "\ok"), folderIn.Replace("\in", "\nok")}
+            Directory.CreateDirectory(ordner)
+        Next
     End Sub
 
     Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click

@@ -1,0 +1,127 @@
+Imports BrameVik
+Imports IntraSell_DLL
+Imports TConnectSync
+Imports Xunit
+
+Public Class TConnectSyncTests
+    Private ReadOnly folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "tconnect")
+    Private ReadOnly inFolder As String = folder & "\in"
+    Private ReadOnly settings As New ClassSettings
+
+    Public Sub New()
+        TestDb.Use()
+        TestDb.Exec("DELETE FROM buchvorgang; DELETE FROM `buchvorgang-artikel`; DELETE FROM ofadressen; DELETE FROM `ofadressen-settings`; DELETE FROM buchvorgaengeeigenschaften; DELETE FROM tasks")
+        For Each old In {folder, "in"}
+            If IO.Directory.Exists(old) Then IO.Directory.Delete(old, True)
+        Next
+        settings.Write("intrasell_daten_2_ConnectionString", TestDb.DbConnString)
+        settings.Write("tconnect_in", inFolder)
+        settings.Write("tconnect_aktiv", "True")
+        Main.ListPopUps.Clear()
+        Main.ListErrors.Clear()
+    End Sub
+
+    ''' <summary>FormStart's default instance, the one the importer hands its orders to.</summary>
+    Private ReadOnly Property Main As FormStart
+        Get
+            Dim project = GetType(FormStart).Assembly.GetType("TConnectSync.My.MyProject")
+            Dim forms = project.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            Return CType(forms.GetType().GetProperty("FormStart").GetValue(forms), FormStart)
+        End Get
+    End Property
+
+    Private Function Drop(name As String, Optional content As String = Nothing) As String
+        IO.Directory.CreateDirectory(inFolder)
+        Dim file = inFolder & "\" & name
+        IO.File.WriteAllText(file, If(content, IO.File.ReadAllText("sample_order.xml")))
+        Return file
+    End Function
+
+    <Fact>
+    Public Sub FolderImportCreatesOrderAndShowsPopUp()
+        Dim tab As New ucLieferservice
+        tab.Lade()
+        Drop("4711.xml")
+        tab.FileImportCheck()
+        Assert.True(IO.File.Exists(folder & "\ok\4711.xml"))
+        Assert.Equal("AU", Main.ListPopUps.Single().intraSellOrder.Typ)
+        Dim nummer = Main.ListPopUps.Single().intraSellOrder.Nummer
+        Assert.Equal("tconnect:orderid:4711", CStr(FunctionsVars.FirstRow("select Woher from buchvorgang where Nummer=" & nummer)))
+        Assert.Equal("Zustellung", CStr(FunctionsVars.FirstRow("select TransportMethode from buchvorgang where Nummer=" & nummer)))
+        Assert.Equal(23.5D, CDec(FunctionsVars.FirstRow("select SummeBrutto from buchvorgang where Nummer=" & nummer)))
+        Assert.Equal("Pizza, Extra Käse", CStr(FunctionsVars.FirstRow("select Bezeichnung from `buchvorgang-artikel` where ArtNr=10")))
+        Assert.Equal(9.5D, CDec(FunctionsVars.FirstRow("select Preis_Brutto from `buchvorgang-artikel` where ArtNr=10")))
+        Assert.Equal("15.12.2026 18:30:00", ModuleGlobal.intrasell.vorgang.GetVorgangEigenschaft("AU", CStr(nummer), "Zustellzeit"))
+
+        Drop("4712.xml")
+        tab.FileImportCheck()
+        Assert.Equal(1L, CLng(FunctionsVars.FirstRow("select count(*) from ofadressen")))
+        Assert.Equal(1L, CLng(FunctionsVars.FirstRow("select count(distinct KundNr) from buchvorgang where KundNr is not null")))
+
+        Main.CheckAndShowVorgang()
+        Assert.Single(Main.ListPopUps)
+        Dim pop = Application.OpenForms.OfType(Of PopUp)().Last()
+        Assert.Equal("AU-" & nummer, Ctl(Of Label)(pop, "LabelTypNummer").Text)
+        pop.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BrokenFileGoesToNokAndIsMailed()
+        Dim tab As New ucLieferservice
+        tab.Lade()
+        Drop("kaputt.xml", "<order><customer>")
+        tab.FileImportCheck()
+        Assert.True(IO.File.Exists(folder & "\nok\kaputt.xml"))
+        Assert.Contains("kaputt.xml", Main.ListErrors.Single())
+        Assert.Contains("kaputt.xml", IO.File.ReadAllText("standin/mails.jsonl"))
+
+        tab.FileNOKCheck()
+        Dim dialog = Application.OpenForms.OfType(Of Achtung)().Last()
+        Dim retry = Ctl(Of Button)(dialog, "ButtonAktion")
+        Assert.Equal("Noch einmal versuchen", retry.Text)
+        retry.PerformClick()
+        Assert.True(IO.File.Exists(inFolder & "\kaputt.xml"))
+    End Sub
+
+    <Fact>
+    Public Sub TimeButtonConfirmsTheOrderToLieferservice()
+        Dim tab As New ucLieferservice
+        tab.Lade()
+        Drop("4800.xml")
+        tab.FileImportCheck()
+        Dim nummer = CStr(Main.ListPopUps.Single().intraSellOrder.Nummer)
+        Call New ImportAuftragListener().Init()
+        FunctionsVars.SetVarValue("POPUP_AUTOMATISCH_SCHLIESSEN", True)
+        Dim pop = PopUp.ShowPopUp("tconnect", "4800", "AU", nummer, "Zustellung", Nothing)
+        Ctl(Of Button)(pop, "Button45Min").PerformClick()
+        Assert.Contains("<info>45</info>", IO.File.ReadAllText(folder & "\out\4800.xml"))
+        Assert.Contains("Info=45", ModuleGlobal.intrasell.vorgang.GetVorgangEigenschaft("AU", nummer, "TConnectSync:CommandRequestHandler"))
+    End Sub
+
+    <Fact>
+    Public Sub StartOpensTheWindowWithTabsAndLog()
+        Dim form As New FormStart
+        form.Show()
+        Assert.Contains("FormStart_Load", Ctl(Of TextBox)(form, "txtLog").Text)
+        Assert.Equal(10, Ctl(Of TabControl)(form, "TabControlPlugins").TabPages.Count)
+        Assert.Equal(TestDb.DbConnString, Ctl(Of TextBox)(form, "TextBoxIntraSell").Text)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MjamTabSavesAndReloadsItsSettings()
+        Dim mjam As New ucMjam
+        Ctl(Of TextBox)(mjam, "TextBoxFolderIn").Text = folder & "\mjam\in"
+        Ctl(Of TextBox)(mjam, "TextBoxTage").Text = "3"
+        Ctl(Of Button)(mjam, "ButtonSave").PerformClick()
+        Click(Ctl(Of CheckBox)(mjam, "CheckBoxMjam"))
+        Assert.True(settings.ReadBoolean("mjam_aktiv"))
+        Assert.Equal("true", FunctionsVars.VarValue("Online Bestellungen Lieferservice.at_autostart"))
+        Dim again As New ucMjam
+        again.Lade()
+        Assert.Equal("3", Ctl(Of TextBox)(again, "TextBoxTage").Text)
+        Assert.True(again.IsAktiv())
+        Click(Ctl(Of CheckBox)(again, "CheckBoxMjam"))
+        Assert.False(again.IsAktiv())
+    End Sub
+End Class
