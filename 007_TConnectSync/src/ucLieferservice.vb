@@ -9,8 +9,8 @@ Public Class ucLieferservice
     Inherits UserControl
     Implements InterfaceSchnittstelle
 
-    Protected settings As New ClassSettings
-    Protected ExtractVorgangTConnect As New ExtractVorgangTConnect()
+    Private settings As New ClassSettings
+    Private ExtractVorgangTConnect As New ExtractVorgangTConnect()
     Friend WithEvents CheckBoxAktiv As New CheckBox With {.Name = "CheckBoxAktiv", .Text = "aktiv", .Location = New Point(20, 20), .AutoSize = True}
     Friend TextBoxFolderIn As New TextBox With {.Name = "TextBoxFolderIn", .Location = New Point(20, 60), .Width = 500}
     Friend WithEvents ButtonSave As New Button With {.Name = "ButtonSave", .Text = "Speichern", .Location = New Point(530, 58), .AutoSize = True}
@@ -23,17 +23,17 @@ Public Class ucLieferservice
     End Sub
 
     ''' <summary>The platform whose name prefixes the settings keys and the orders' Woher.</summary>
-    Protected Overridable ReadOnly Property System As Systems
+    Private ReadOnly Property System As Systems
         Get
             Return Systems.tconnect
         End Get
     End Property
 
-    Protected Function Key(name As String) As String
+    Private Function Key(name As String) As String
         Return System.ToString & "_" & name & InstanzNr
     End Function
 
-    Public Overridable Function PopUpIcon() As Bitmap Implements InterfaceSchnittstelle.PopUpIcon
+    Public Function PopUpIcon() As Bitmap Implements InterfaceSchnittstelle.PopUpIcon
         Return New Bitmap(64, 64)
     End Function
 
@@ -62,7 +62,7 @@ Public Class ucLieferservice
     End Sub
 
     ''' <summary>Imports the first order file of the in-folder; the next waits for the next call.</summary>
-    Public Overridable Sub FileImportCheck() Implements InterfaceSchnittstelle.FileImportCheck
+    Public Sub FileImportCheck() Implements InterfaceSchnittstelle.FileImportCheck
         LabelLastCheck.Text = " um " & Now()
         Dim files = ModuleDOS.ListFilesInFolder(settings.Read(Key("in")), False, "xml")
         If files Is Nothing OrElse files.Length = 0 Then Exit Sub
