@@ -1,12 +1,20 @@
 #!/usr/bin/env python3
-"""Stand-in for the error-mail web service (ServiceSMS) that TConnectSync calls.
+"""Stand-in for the delivery platforms and the error-mail web service (ServiceSMS) that
+TConnectSync calls.
 
 A small local HTTP server (also usable as the http_proxy for the fixed http URL in the code).
-It answers the SOAP call Send with SendEmailOK = true and appends every mail it receives
-(subject and text) as one JSON line to mails.jsonl in its data folder.
+- Mail: answers the SOAP call Send with SendEmailOK = true and appends every mail it receives
+  (subject and text) as one JSON line to mails.jsonl in its data folder.
+- Orders: a GET under /posapi/ answers {"orders": [...]} with the JSON files queued in
+  DATA_FOLDER/posapi, under /hungrylama/ a JSON array of those in DATA_FOLDER/hungrylama, under
+  /appsmart/ one XML file queued in DATA_FOLDER/appsmart per call, in turn. Queued orders stay
+  until they are deleted, as on the platforms.
+- Confirmations: every other POST (status messages) and every GET of order.php is appended to
+  received.jsonl as {"path", "query", "body"}.
 Usage: platform_server.py PORT DATA_FOLDER
 """
-import json, os, re, sys
+import glob, json, os, sys
+from urllib.parse import urlsplit
 from http.server import BaseHTTPRequestHandler, ThreadingHTTPServer
 from xml.etree import ElementTree
 
@@ -29,6 +37,25 @@ class Handler(BaseHTTPRequestHandler):
         self.end_headers()
         self.wfile.write(data)
 
+    def queued(self, platform, ext):
+        return [open(f, encoding="utf-8").read() for f in sorted(glob.glob(os.path.join(self.server.data, platform, "*." + ext)))]
+
+    def do_GET(self):
+        url = urlsplit(self.path)
+        platform = url.path.strip("/").split("/")[0]
+        if url.path.endswith("order.php"):
+            self.record("received.jsonl", {"path": url.path, "query": url.query, "body": ""})
+            return self.answer(200, "OK", "text/plain")
+        if platform == "posapi":
+            return self.answer(200, '{"orders": [%s]}' % ",".join(self.queued("posapi", "json")), "application/json")
+        if platform == "hungrylama":
+            return self.answer(200, "[%s]" % ",".join(self.queued("hungrylama", "json")), "application/json")
+        if platform == "appsmart":
+            orders = self.queued("appsmart", "xml")
+            self.server.turn += 1
+            return self.answer(200, orders[self.server.turn % len(orders)] if orders else "<orders/>", "text/xml")
+        self.answer(404, "unknown", "text/plain")
+
     def do_POST(self):
         body = self.rfile.read(int(self.headers.get("Content-Length", 0))).decode("utf-8")
         if "ServiceSMS" in self.path:
@@ -36,7 +63,9 @@ class Handler(BaseHTTPRequestHandler):
             field = lambda n: (root.find(".//{%s}%s" % (DC, n)).text or "") if root.find(".//{%s}%s" % (DC, n)) is not None else ""
             self.record("mails.jsonl", {"subject": field("EmailBetreff"), "text": field("Nachricht")})
             return self.answer(200, SEND_RESPONSE, "text/xml; charset=utf-8")
-        self.answer(404, "unknown", "text/plain")
+        url = urlsplit(self.path)
+        self.record("received.jsonl", {"path": url.path, "query": url.query, "body": body})
+        self.answer(200, "{}", "application/json")
 
     def log_message(self, *args):
         pass
@@ -44,6 +73,6 @@ class Handler(BaseHTTPRequestHandler):
 
 if __name__ == "__main__":
     server = ThreadingHTTPServer(("127.0.0.1", int(sys.argv[1])), Handler)
-    server.data = sys.argv[2]
+    server.data, server.turn = sys.argv[2], -1
     os.makedirs(server.data, exist_ok=True)
     server.serve_forever()

@@ -21,15 +21,6 @@ Public Class TConnectSyncTests
         Main.ListErrors.Clear()
     End Sub
 
-    ''' <summary>FormStart's default instance, the one the importer hands its orders to.</summary>
-    Private ReadOnly Property Main As FormStart
-        Get
-            Dim project = GetType(FormStart).Assembly.GetType("TConnectSync.My.MyProject")
-            Dim forms = project.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
-            Return CType(forms.GetType().GetProperty("FormStart").GetValue(forms), FormStart)
-        End Get
-    End Property
-
     Private Function Drop(name As String, Optional content As String = Nothing) As String
         IO.Directory.CreateDirectory(inFolder)
         Dim file = inFolder & "\" & name

@@ -26,6 +26,15 @@ Public Module TestDb
         c.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>FormStart's default instance, the one the importer hands its orders to.</summary>
+    Public ReadOnly Property Main As TConnectSync.FormStart
+        Get
+            Dim project = GetType(TConnectSync.FormStart).Assembly.GetType("TConnectSync.My.MyProject")
+            Dim forms = project.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+            Return CType(forms.GetType().GetProperty("FormStart").GetValue(forms), TConnectSync.FormStart)
+        End Get
+    End Property
+
     Public Sub Use()
         If Not ready Then
             Exec("DROP DATABASE IF EXISTS intrasell_test; CREATE DATABASE intrasell_test", Server)

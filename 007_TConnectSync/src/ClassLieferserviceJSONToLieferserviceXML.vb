@@ -115,7 +115,7 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
             result = result.Replace("@source", CStr(order("platform")))
             result = result.Replace("@paymentmethod", CStr(order("paymentMethod")))
             result = result.Replace("@alternativeamount", "0")
-            result = result.Replace("@electronicallypaid", (order("isPaid") = "true"))
+            result = result.Replace("@electronicallypaid", (LCase(CStr(order("isPaid"))) = "true"))
             result = result.Replace("@customerbusinessname", CStr(order("customer")("companyName")))
             result = result.Replace("@customername", CStr(order("customer")("name")))
             result = result.Replace("@firstname", "")

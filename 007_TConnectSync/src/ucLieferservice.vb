@@ -4,12 +4,14 @@ Imports IntraSell_DLL
 ''' <summary>
 ''' Lieferservice tab: order XML files dropped into the in-folder are imported as orders
 ''' (Systems.tconnect). Settings keys: tconnect_aktiv, tconnect_in (with InstanzNr).
+''' The platform tabs inherit it: they fetch their orders into the in-folder first (HoleBestellungen)
+''' and show the settings their platform's client reads (ClientKeys).
 ''' </summary>
 Public Class ucLieferservice
     Inherits UserControl
     Implements InterfaceSchnittstelle
 
-    Private settings As New ClassSettings
+    Protected settings As New ClassSettings
     Private ExtractVorgangTConnect As New ExtractVorgangTConnect()
     Friend WithEvents CheckBoxAktiv As New CheckBox With {.Name = "CheckBoxAktiv", .Text = "aktiv", .Location = New Point(20, 20), .AutoSize = True}
     Friend TextBoxFolderIn As New TextBox With {.Name = "TextBoxFolderIn", .Location = New Point(20, 60), .Width = 500}
@@ -20,20 +22,38 @@ Public Class ucLieferservice
 
     Public Sub New()
         Controls.AddRange({CheckBoxAktiv, TextBoxFolderIn, ButtonSave, LabelLastCheck})
+        For i = 0 To ClientKeys.Length - 1
+            Controls.Add(New Label With {.Text = ClientKeys(i), .Location = New Point(20, 143 + 35 * i), .AutoSize = True})
+            Controls.Add(New TextBox With {.Name = ClientKeys(i), .Location = New Point(300, 140 + 35 * i), .Width = 500})
+        Next
     End Sub
 
-    ''' <summary>The platform whose name prefixes the settings keys and the orders' Woher.</summary>
-    Private ReadOnly Property System As Systems
+    ''' <summary>The platform whose name goes into the orders' Woher.</summary>
+    Protected Overridable ReadOnly Property System As Systems
         Get
             Return Systems.tconnect
         End Get
     End Property
 
+    ''' <summary>Beginning of this tab's settings keys (tconnect, hungrylama, appsmart, vip, ...).</summary>
+    Protected Overridable ReadOnly Property Prefix As String
+        Get
+            Return System.ToString.ToLower
+        End Get
+    End Property
+
+    ''' <summary>Settings keys read by the platform's client, edited on the tab.</summary>
+    Protected Overridable ReadOnly Property ClientKeys As String()
+        Get
+            Return {}
+        End Get
+    End Property
+
     Private Function Key(name As String) As String
-        Return System.ToString & "_" & name & InstanzNr
+        Return Prefix & "_" & name & InstanzNr
     End Function
 
-    Public Function PopUpIcon() As Bitmap Implements InterfaceSchnittstelle.PopUpIcon
+    Public Overridable Function PopUpIcon() As Bitmap Implements InterfaceSchnittstelle.PopUpIcon
         Return New Bitmap(64, 64)
     End Function
 
@@ -42,8 +62,11 @@ Public Class ucLieferservice
     End Function
 
     Public Sub Lade() Implements InterfaceSchnittstelle.Lade
-        ModuleLog.WriteLog("LADE " & System.ToString & InstanzNr)
+        ModuleLog.WriteLog("LADE " & Prefix & InstanzNr)
         CheckBoxAktiv.Checked = IsAktiv()
+        For Each schluessel In ClientKeys
+            Controls(schluessel).Text = settings.Read(schluessel)
+        Next
         Dim folderIn = settings.Read(Key("in"))
         TextBoxFolderIn.Text = folderIn
         If String.IsNullOrEmpty(folderIn) Then Exit Sub
@@ -54,6 +77,9 @@ Public Class ucLieferservice
 
     Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
         settings.Write(Key("in"), TextBoxFolderIn.Text)
+        For Each schluessel In ClientKeys
+            settings.Write(schluessel, Controls(schluessel).Text)
+        Next
         Lade()
     End Sub
 
@@ -61,9 +87,18 @@ Public Class ucLieferservice
         settings.Write(Key("aktiv"), CStr(CheckBoxAktiv.Checked))
     End Sub
 
+    ''' <summary>Fetches the platform's new orders as order files into folderIn.</summary>
+    Protected Overridable Sub HoleBestellungen(folderIn As String)
+    End Sub
+
     ''' <summary>Imports the first order file of the in-folder; the next waits for the next call.</summary>
     Public Sub FileImportCheck() Implements InterfaceSchnittstelle.FileImportCheck
         LabelLastCheck.Text = " um " & Now()
+        Try
+            HoleBestellungen(settings.Read(Key("in")))
+        Catch ex As Exception
+            ModuleLog.WriteLog(ex)
+        End Try
         Dim files = ModuleDOS.ListFilesInFolder(settings.Read(Key("in")), False, "xml")
         If files Is Nothing OrElse files.Length = 0 Then Exit Sub
         Try
