@@ -1,6 +1,6 @@
 #!/usr/bin/env python3
-"""Stand-in for the delivery platforms and the error-mail web service (ServiceSMS) that
-TConnectSync calls.
+"""Stand-in for the delivery platforms, the Mjam restaurant portal and the error-mail web
+service (ServiceSMS) that TConnectSync and MjamBrowser call.
 
 A small local HTTP server (also usable as the http_proxy for the fixed http URL in the code).
 - Mail: answers the SOAP call Send with SendEmailOK = true and appends every mail it receives
@@ -9,6 +9,9 @@ A small local HTTP server (also usable as the http_proxy for the fixed http URL 
   DATA_FOLDER/posapi, under /hungrylama/ a JSON array of those in DATA_FOLDER/hungrylama, under
   /appsmart/ one XML file queued in DATA_FOLDER/appsmart per call, in turn. Queued orders stay
   until they are deleted, as on the platforms.
+- Mjam portal: under /mjam/, the orders page (path ending in "orders") loads the deliveries
+  resource, which answers {"orders": [...]} with the JSON files queued in DATA_FOLDER/mjam, or []
+  when there are none.
 - Confirmations: every other POST (status messages) and every GET of order.php is appended to
   received.jsonl as {"path", "query", "body"}.
 Usage: platform_server.py PORT DATA_FOLDER
@@ -50,6 +53,11 @@ class Handler(BaseHTTPRequestHandler):
             return self.answer(200, '{"orders": [%s]}' % ",".join(self.queued("posapi", "json")), "application/json")
         if platform == "hungrylama":
             return self.answer(200, "[%s]" % ",".join(self.queued("hungrylama", "json")), "application/json")
+        if platform == "mjam" and url.path.rstrip("/").endswith("orders"):
+            return self.answer(200, '<html><body><h1>Orders</h1><script src="/api/v1/deliveries?status=ALL"></script></body></html>', "text/html")
+        if platform == "mjam" and "deliveries" in url.path:
+            orders = self.queued("mjam", "json")
+            return self.answer(200, '{"orders": [%s]}' % ",".join(orders) if orders else "[]", "application/json")
         if platform == "appsmart":
             orders = self.queued("appsmart", "xml")
             self.server.turn += 1

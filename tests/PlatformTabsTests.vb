@@ -119,19 +119,14 @@ Public Class PlatformTabsTests
 
     <Fact>
     Public Sub PosapiConfirmBuildsTheStatusMessages()
-        Dim log As New List(Of String)
-        Dim handler As IntraSell_DLL.ModuleLog.LogEventEventHandler = Sub(line) log.Add(line)
-        AddHandler IntraSell_DLL.ModuleLog.LogEvent, handler
-        Try
-            Dim confirm As New LieferservicePOSAPIConfirm
-            confirm.SendOrderStatus("901_k901", "KUECHE")
-            confirm.SendOrderStatus("901_k901", "storniert")
-            confirm.SendOrderStatus("901_k901", "unbekannt")
-            confirm.SendOrderZustellzeit("901_k901", "nach Wunsch")
-            confirm.SendOrderZustellzeit("ohneKey", "20")
-        Finally
-            RemoveHandler IntraSell_DLL.ModuleLog.LogEvent, handler
-        End Try
+        Dim log = TestDb.Logged(Sub()
+                                    Dim confirm As New LieferservicePOSAPIConfirm
+                                    confirm.SendOrderStatus("901_k901", "KUECHE")
+                                    confirm.SendOrderStatus("901_k901", "storniert")
+                                    confirm.SendOrderStatus("901_k901", "unbekannt")
+                                    confirm.SendOrderZustellzeit("901_k901", "nach Wunsch")
+                                    confirm.SendOrderZustellzeit("ohneKey", "20")
+                                End Sub)
         Dim messages = log.Where(Function(l) l.Contains("{""id""")).Select(Function(l) Newtonsoft.Json.Linq.JObject.Parse(l.Substring(l.IndexOf("{")))).ToList()
         Assert.Equal({"kitchen", "error", "confirmed_change_delivery_time"}, messages.Select(Function(m) CStr(m("status"))))
         Assert.All(messages, Sub(m) Assert.Equal("901/k901", CStr(m("id")) & "/" & CStr(m("key"))))

@@ -35,6 +35,19 @@ Public Module TestDb
         End Get
     End Property
 
+    ''' <summary>The lines IntraSell_DLL's log gets while action runs.</summary>
+    Public Function Logged(action As Action) As List(Of String)
+        Dim log As New List(Of String)
+        Dim handler As ModuleLog.LogEventEventHandler = Sub(line) log.Add(line)
+        AddHandler ModuleLog.LogEvent, handler
+        Try
+            action()
+        Finally
+            RemoveHandler ModuleLog.LogEvent, handler
+        End Try
+        Return log
+    End Function
+
     Public Sub Use()
         If Not ready Then
             Exec("DROP DATABASE IF EXISTS intrasell_test; CREATE DATABASE intrasell_test", Server)

@@ -4,7 +4,7 @@ Imports TConnectSync
 
 Public Class MjamPortalRestarantWorker : Implements IWorker
 	Dim MJAM_LOGIN_URL As String = "https://mjam.portal.restaurant/orders/?from=2021-05-19&to=2021-05-19&billableFilterState=ALL"
-	Private converter As New ClassMjamRestaurantPartnerToLieferservice
+	Private converter As New ClassEssenserviceToLieferservice
 
 
 	Function GetLoginURL() As String Implements IWorker.GetLoginURL

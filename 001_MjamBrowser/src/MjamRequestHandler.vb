@@ -23,7 +23,7 @@ Public Class MjamRequestHandler : Inherits RequestHandler
 	End Property
 
 
-	Public Overloads Function GetResourceRequestHandler(chromiumWebBrowser As IWebBrowser, browser As IBrowser, frame As IFrame, request As CefSharp.IRequest, isNavigation As Boolean, isDownload As Boolean, requestInitiator As String, ByRef disableDefaultHandling As Boolean) As IResourceRequestHandler
+	Protected Overrides Function GetResourceRequestHandler(chromiumWebBrowser As IWebBrowser, browser As IBrowser, frame As IFrame, request As CefSharp.IRequest, isNavigation As Boolean, isDownload As Boolean, requestInitiator As String, ByRef disableDefaultHandling As Boolean) As IResourceRequestHandler
 		Diagnostics.Debug.WriteLine("GetResourceRequestHandler for " & request.Url)
 
 		' URLs containing "google" are never captured, even when they match the filter.

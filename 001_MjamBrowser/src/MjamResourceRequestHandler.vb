@@ -22,7 +22,7 @@ Public Class MjamResourceRequestHandler : Inherits ResourceRequestHandler
 		End Set
 	End Property
 
-	Public Overloads Function GetResourceResponseFilter(browserControl As IWebBrowser, browser As IBrowser, frame As IFrame, request As IRequest, response As IResponse) As IResponseFilter
+	Protected Overrides Function GetResourceResponseFilter(browserControl As IWebBrowser, browser As IBrowser, frame As IFrame, request As IRequest, response As IResponse) As IResponseFilter
 
 		' Filters are keyed by request identifier so OnResourceLoadComplete finds the bytes
 		' collected for this same request.
@@ -41,7 +41,7 @@ Public Class MjamResourceRequestHandler : Inherits ResourceRequestHandler
 				Dim file = "deliveries_" & request.Identifier.ToString & ".json"
 				Dim sJson = Encoding.UTF8.GetString(filter.DataAll.ToArray)
 				System.IO.File.WriteAllText(file, sJson)
-				ModuleLog.WriteLog("Convert file " & file)
+				IntraSell_DLL.ModuleLog.WriteLog("Convert file " & file)
 
 				Me.Converter.Convert("c:\mjam\in", file, False)
 

@@ -4,7 +4,7 @@ Imports TConnectSync
 
 Public Class MjamRestaurantPartnerWorker : Implements IWorker
 	Dim MJAM_LOGIN_URL As String = "https://web.eu.restaurant-partners.com/orders"
-	Private converter As New ClassMjamRestaurantPartnerToLieferservice
+	Private converter As New ClassEssenserviceToLieferservice
 
 
 	Function GetLoginURL() As String Implements IWorker.GetLoginURL

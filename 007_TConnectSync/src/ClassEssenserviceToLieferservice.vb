@@ -5,8 +5,17 @@ Imports Newtonsoft.Json
 Imports System.Globalization
 
 Public Class ClassEssenserviceToLieferservice
+    Implements IConverter
 
     Private geladeneDataien As List(Of String) = New List(Of String)
+
+    ''' <summary>Orders whose order date is more than this many days old are left out; 0 keeps all.</summary>
+    Public Property FilterTage As Integer
+
+    ''' <summary>The folder is made absolute first: Mono maps backslashes consistently only in absolute paths.</summary>
+    Public Sub Convert(targetFolder As String, inputJSONFilename As String, throwErros As Boolean) Implements IConverter.Convert
+        Convert(Path.GetFullPath(targetFolder), inputJSONFilename)
+    End Sub
 
     Public Sub Convert(targetFolder As String, inputJSON As String)
         Try
@@ -24,6 +33,11 @@ Public Class ClassEssenserviceToLieferservice
                 Dim order_template As String = File.ReadAllText("empty_lieferservice_template.xml")
 
                 Dim orderKey As String = order("orderKey")
+
+                If FilterTage > 0 AndAlso TimestampToDate(order("orderDate")) < Now.AddDays(-FilterTage) Then
+                    ModuleLog.WriteLog("Mjam Bestellung " + orderKey + " ist älter als " + CStr(FilterTage) + " Tage")
+                    Continue For
+                End If
 
                 Dim zieldatei As String = targetFolder + "\" + orderKey + ".xml"
 

@@ -53,8 +53,9 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
             Log("Start MjamBrowser\MjamBrowser.exe" & InstanzNr)
             ' Every running MjamBrowser is ended first, so only the newly started one remains.
             KillMjamBrowser()
-            ' The relative path is resolved against the current working directory.
-            Shell("MjamBrowser\MjamBrowser.exe", AppWinStyle.NormalFocus)
+            ' The relative path is resolved against the current working directory (joined with the
+            ' platform's separator: Mono starts no program from a backslash path).
+            Shell(Path.Combine("MjamBrowser", "MjamBrowser.exe"), AppWinStyle.NormalFocus)
 
         End If
 
@@ -100,14 +101,14 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
                     Directory.CreateDirectory(mjam_in)
                 End If
 
-                ' Replace swaps every "in" anywhere in the path, not just the last folder. For
-                ' example, "c:\mjam\in\" becomes "c:\mjam\ok\" here and "c:\mjam\nok\" below.
-                If Not Directory.Exists(mjam_in.Replace("in", "ok")) Then
-                    Directory.CreateDirectory(mjam_in.Replace("in", "ok"))
+                ' Only the "\in" folder is swapped, e.g. "c:\mjam\in\" becomes "c:\mjam\ok\" here and
+                ' "c:\mjam\nok\" below.
+                If Not Directory.Exists(mjam_in.Replace("\in", "\ok")) Then
+                    Directory.CreateDirectory(mjam_in.Replace("\in", "\ok"))
                 End If
 
-                If Not Directory.Exists(mjam_in.Replace("in", "nok")) Then
-                    Directory.CreateDirectory(mjam_in.Replace("in", "nok"))
+                If Not Directory.Exists(mjam_in.Replace("\in", "\nok")) Then
+                    Directory.CreateDirectory(mjam_in.Replace("\in", "\nok"))
                 End If
 
 
