@@ -17,3 +17,5 @@ GRANT ALL PRIVILEGES ON *.* TO 'intrasell'@'localhost';
 ALTER USER 'root'@'localhost' IDENTIFIED VIA unix_socket OR mysql_native_password USING PASSWORD('<password>');
 FLUSH PRIVILEGES;
 SQL
+# The schema, as the programs create it at start; the EF demo (002) does not create it itself.
+mysql -uroot intrasell_daten_2 < "$(dirname "$0")/../004_IntraSellDLL/src/sql/001_tables.sql"

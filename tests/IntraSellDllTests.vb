@@ -70,6 +70,7 @@ Public Class IntraSellDllTests
 
     <Fact>
     Public Sub OrderPropertiesSetGet()
+        TestDb.Exec("DELETE FROM buchvorgaengeeigenschaften")
         Dim vorgang As New IntraSellVorgang
         vorgang.Init(FunctionsDB.GetConnString)
         Assert.Null(vorgang.GetVorgangEigenschaft("AU", "1", "Zustellzeit"))

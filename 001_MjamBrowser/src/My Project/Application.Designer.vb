@@ -1,13 +1,6 @@
-Option Strict On
-Option Explicit On
-
 Namespace My
     ''' <summary>The application framework starts FormMjamBrowser as main form.</summary>
     Partial Friend Class MyApplication
-
-        Public Sub New()
-            MyBase.New(Global.Microsoft.VisualBasic.ApplicationServices.AuthenticationMode.Windows)
-        End Sub
 
         Protected Overrides Sub OnCreateMainForm()
             ' The Mjam settings are TConnectSync's, one folder up; the log stays beside the program.

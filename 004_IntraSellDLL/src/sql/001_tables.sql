@@ -32,7 +32,7 @@ CREATE TABLE IF NOT EXISTS buchvorgang (
 );
 
 CREATE TABLE IF NOT EXISTS `buchvorgang-artikel` (
-  Id INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  Id INT NOT NULL AUTO_INCREMENT,
   Typ VARCHAR(2) NOT NULL,
   Nummer INT NOT NULL,
   ArtNr INT NULL,
@@ -40,7 +40,8 @@ CREATE TABLE IF NOT EXISTS `buchvorgang-artikel` (
   Stk DECIMAL(18,4) NULL,
   Preis_Brutto DECIMAL(18,4) NULL,
   MWST INT NULL,
-  KEY (Typ, Nummer)
+  PRIMARY KEY (Typ, Nummer, Id),
+  KEY (Id)
 );
 
 CREATE TABLE IF NOT EXISTS buchvorgaengeeigenschaften (
