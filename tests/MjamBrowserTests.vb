@@ -55,7 +55,9 @@ Public Class MjamBrowserTests
             Assert.Equal(12.5D, CDec(FunctionsVars.FirstRow("select SummeBrutto from buchvorgang where Woher='mjam:orderid:mj1'")))
         Finally
             ' Under Mono the process is named mono-sgen, so KillMjamBrowser does not find it.
-            Process.Start("pkill", "-f MjamBrowser/MjamBrowser.exe").WaitForExit()
+            For Each p In Process.GetProcesses().Where(Function(x) IO.File.Exists("/proc/" & x.Id & "/cmdline"))
+                If IO.File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains("MjamBrowser.exe") Then p.Kill()
+            Next
             settings.Write("mjam_aktiv", "False")
             settings.Write("mjam_aktiv_restaurant_partner", "False")
         End Try
