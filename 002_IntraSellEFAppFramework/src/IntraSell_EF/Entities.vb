@@ -57,6 +57,14 @@ Namespace Global.IntraSell_EF
         <ForeignKey("KundNr")>
         Public Property Kunde As Kunde
         Public Property Positionen As New List(Of VorgangArtikel)
+
+        ''' <summary>The lines under the name the Vorgang form's designer binds.</summary>
+        <NotMapped>
+        Public ReadOnly Property Artikeln As List(Of VorgangArtikel)
+            Get
+                Return Positionen
+            End Get
+        End Property
     End Class
 
     ''' <summary>A line of an order; Id counts the lines within it.</summary>
