@@ -52,6 +52,16 @@ Public Class dsAdressen
         Protected Sub SetValue(column As String, value As Object)
             Me(column) = If(value, DBNull.Value)
         End Sub
+
+        ''' <summary>The customer number, a column of every address table.</summary>
+        Public Property IDNR As Integer
+            Get
+                Return CInt(GetValue("IDNR"))
+            End Get
+            Set(value As Integer)
+                SetValue("IDNR", value)
+            End Set
+        End Property
     End Class
 
     Public Class ofadressenDataTable
@@ -73,14 +83,6 @@ Public Class dsAdressen
             MyBase.New(builder)
         End Sub
 
-        Public Property IDNR As Integer
-            Get
-                Return CInt(GetValue("IDNR"))
-            End Get
-            Set(value As Integer)
-                SetValue("IDNR", value)
-            End Set
-        End Property
         Public Property Land As Integer
             Get
                 Return CInt(GetValue("Land"))
@@ -238,14 +240,6 @@ Public Class dsAdressen
             MyBase.New(builder)
         End Sub
 
-        Public Property IDNR As Integer
-            Get
-                Return CInt(GetValue("IDNR"))
-            End Get
-            Set(value As Integer)
-                SetValue("IDNR", value)
-            End Set
-        End Property
         Public Property Kundengruppe As String
             Get
                 Return CStr(GetValue("Kundengruppe"))
