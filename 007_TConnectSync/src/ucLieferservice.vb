@@ -94,12 +94,13 @@ Public Class ucLieferservice
     ''' <summary>Imports the first order file of the in-folder; the next waits for the next call.</summary>
     Public Sub FileImportCheck() Implements InterfaceSchnittstelle.FileImportCheck
         LabelLastCheck.Text = " um " & Now()
+        Dim folderIn = settings.Read(Key("in"))
         Try
-            HoleBestellungen(settings.Read(Key("in")))
+            HoleBestellungen(folderIn)
         Catch ex As Exception
             ModuleLog.WriteLog(ex)
         End Try
-        Dim files = ModuleDOS.ListFilesInFolder(settings.Read(Key("in")), False, "xml")
+        Dim files = ModuleDOS.ListFilesInFolder(folderIn, False, "xml")
         If files Is Nothing OrElse files.Length = 0 Then Exit Sub
         Try
             ExtractVorgangTConnect.LoadFile(files(0), System.ToString, Me, True)
