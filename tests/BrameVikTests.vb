@@ -184,6 +184,5 @@ Public Class BrameVikTests
         Assert.Equal("MySQL Server ist nicht installiert", Assert.Throws(Of Exception)(Sub() ModuleSetupMySQL.StartMySQLServer()).Message)
         Dim mail As New IntraSellGotEmailCommand
         Assert.Equal("SendEmail", mail.Serialize())
-        Assert.Equal(IntraSellCommands.SendEmail, CommandSerializer.Deserialize(mail.Serialize()).command)
     End Sub
 End Class

@@ -46,7 +46,7 @@ Public Class PlatformTabsTests
     End Function
 
     Private Shared Function Count(woher As String) As Long
-        Return CLng(FunctionsVars.FirstRow("select count(*) from buchvorgang where Woher like '" & woher & "%'"))
+        Return CLng(TestDb.Scalar("select count(*) from buchvorgang where Woher like @p0", woher & "%"))
     End Function
 
     <Fact>
@@ -99,7 +99,7 @@ Public Class PlatformTabsTests
         FunctionsVars.SetVarValue("POPUP_AUTOMATISCH_SCHLIESSEN", True)
         Dim orders = {("hungrylama", "77_k77", 9101), ("appsmart", "5501", 9102), ("VIP", "6601", 9103)}
         For Each o In orders
-            TestDb.Exec("INSERT INTO buchvorgang (Typ, Nummer, Woher, Status) VALUES ('AU', " & o.Item3 & ", '" & o.Item1 & ":orderid:" & o.Item2 & "', 'NEU')")
+            TestDb.Scalar("INSERT INTO buchvorgang (Typ, Nummer, Woher, Status) VALUES ('AU', @p0, @p1, 'NEU')", o.Item3, o.Item1 & ":orderid:" & o.Item2)
             Dim pop = PopUp.ShowPopUp(o.Item1, o.Item2, "AU", CStr(o.Item3), "Zustellung", Nothing)
             Ctl(Of Button)(pop, "Button45Min").PerformClick()
             ModuleGlobal.RequestCommandDirekt(New IntraSellVorgangStatusCommand With {.command = IntraSellCommands.VorgangStatus, .Typ = "AU", .Nummer = CStr(o.Item3), .Status = "ZUGESTELLT"})

@@ -37,9 +37,9 @@ Public Class TConnectSyncTests
         Assert.True(IO.File.Exists(folder & "\ok\4711.xml"))
         Assert.Equal("AU", Main.ListPopUps.Single().intraSellOrder.Typ)
         Dim nummer = Main.ListPopUps.Single().intraSellOrder.Nummer
-        Assert.Equal("tconnect:orderid:4711", CStr(FunctionsVars.FirstRow("select Woher from buchvorgang where Nummer=" & nummer)))
-        Assert.Equal("Zustellung", CStr(FunctionsVars.FirstRow("select TransportMethode from buchvorgang where Nummer=" & nummer)))
-        Assert.Equal(23.5D, CDec(FunctionsVars.FirstRow("select SummeBrutto from buchvorgang where Nummer=" & nummer)))
+        Assert.Equal("tconnect:orderid:4711", CStr(TestDb.Scalar("select Woher from buchvorgang where Nummer=@p0", nummer)))
+        Assert.Equal("Zustellung", CStr(TestDb.Scalar("select TransportMethode from buchvorgang where Nummer=@p0", nummer)))
+        Assert.Equal(23.5D, CDec(TestDb.Scalar("select SummeBrutto from buchvorgang where Nummer=@p0", nummer)))
         Assert.Equal("Pizza, Extra Käse", CStr(FunctionsVars.FirstRow("select Bezeichnung from `buchvorgang-artikel` where ArtNr=10")))
         Assert.Equal(9.5D, CDec(FunctionsVars.FirstRow("select Preis_Brutto from `buchvorgang-artikel` where ArtNr=10")))
         Assert.Equal("15.12.2026 18:30:00", ModuleGlobal.intrasell.vorgang.GetVorgangEigenschaft("AU", CStr(nummer), "Zustellzeit"))
@@ -66,12 +66,19 @@ Public Class TConnectSyncTests
         Assert.Contains("kaputt.xml", Main.ListErrors.Single())
         Assert.Contains("kaputt.xml", IO.File.ReadAllText("standin/mails.jsonl"))
 
-        tab.FileNOKCheck()
+        ' Corrected in nok and retried after a restart: the first attempt's working copy must not block it.
+        IO.File.Copy("sample_order.xml", folder & "\nok\kaputt.xml", True)
+        Dim restarted As New ucLieferservice
+        restarted.Lade()
+        restarted.FileNOKCheck()
         Dim dialog = Application.OpenForms.OfType(Of Achtung)().Last()
         Dim retry = Ctl(Of Button)(dialog, "ButtonAktion")
         Assert.Equal("Noch einmal versuchen", retry.Text)
         retry.PerformClick()
         Assert.True(IO.File.Exists(inFolder & "\kaputt.xml"))
+        restarted.FileImportCheck()
+        Assert.True(IO.File.Exists(folder & "\ok\kaputt.xml"))
+        Assert.Equal("AU", Main.ListPopUps.Single().intraSellOrder.Typ)
     End Sub
 
     <Fact>

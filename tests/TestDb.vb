@@ -16,6 +16,18 @@ Public Module TestDb
         End Using
     End Sub
 
+    ''' <summary>Runs sql with its values as the parameters @p0, @p1, ...; the first column of the first row.</summary>
+    Public Function Scalar(sql As String, ParamArray values() As Object) As Object
+        Using c As New MySql.Data.MySqlClient.MySqlConnection(DbConnString)
+            c.Open()
+            Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, c)
+            For i = 0 To values.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
     ''' <summary>The control of that name on the form.</summary>
     Public Function Ctl(Of T As Control)(parent As Control, name As String) As T
         Return CType(parent.Controls.Find(name, True).Single(), T)

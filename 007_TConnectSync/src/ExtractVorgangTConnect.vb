@@ -70,10 +70,11 @@ Public Class ExtractVorgangTConnect
             CreateSourceMoveDirectories(filename)
 
             ' A working copy goes into a relative "in" folder under the current directory. The
-            ' source stays in the inbox until it is moved below.
+            ' source stays in the inbox until it is moved below. An older copy is overwritten in the
+            ' copy itself: under Mono, File.Exists does not find a relative path written with a
+            ' backslash, but File.Copy does.
             Dim destinationFilename = "in\" & fileinfo.Name
-            If File.Exists(destinationFilename) Then File.Delete(destinationFilename)
-            File.Copy(filename, destinationFilename)
+            File.Copy(filename, destinationFilename, True)
 
             Dim ds As New DataSet
             ds.ReadXml(destinationFilename, XmlReadMode.InferSchema)
