@@ -20,6 +20,9 @@ Public Class Vorgang
         ' This only binds the order loaded at startup and does not read the database again.
         VorgangBindingSource.DataSource = aktuellerVorgang
         ArtikelnBindingSource.DataSource = aktuellerVorgang.Positionen
+        ' Mono's DataGridView keeps the column bindings it made at design time: bound anew, it shows the lines' values.
+        dgvArtikeln.DataSource = Nothing
+        dgvArtikeln.DataSource = ArtikelnBindingSource
 
     End Sub
 
