@@ -19,12 +19,11 @@ Public Module TestDb
     ''' <summary>Runs sql with its values as the parameters @p0, @p1, ...; the first column of the first row.</summary>
     Public Function Scalar(sql As String, ParamArray values() As Object) As Object
         Using c As New MySql.Data.MySqlClient.MySqlConnection(DbConnString)
-            c.Open()
             Dim cmd As New MySql.Data.MySqlClient.MySqlCommand(sql, c)
             For i = 0 To values.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, values(i))
             Next
-            Return cmd.ExecuteScalar()
+            Return New IntraSellVars().FirstRow(cmd)
         End Using
     End Function
 
