@@ -15,7 +15,7 @@ Public Class EfDemoTests
             INSERT INTO grartikel (ArtNr, Bezeichnung, ArtKatNr, PreisATS, PreisATS_Brutto) VALUES (9001, 'EF Margherita', 9001, 7.5, 9);
             INSERT INTO ofadressen (IDNR, Firma, Name) VALUES (9001, 'EF Kunde GmbH', 'Kunde');
             INSERT INTO buchvorgang (Typ, Nummer, KundNr, Datum, SummeBrutto) VALUES ('AU', 10094, 9001, NOW(), 23.5);
-            INSERT INTO `buchvorgang-artikel` (Id, Typ, Nummer, ArtNr, Bezeichnung, Stk, Preis_Brutto) VALUES (1, 'AU', 10094, 9001, 'EF Margherita', 2, 9), (2, 'AU', 10094, NULL, 'Cola', 1, 5.5);
+            INSERT INTO `buchvorgang-artikel` (Id, Typ, Nummer, ArtNr, Bezeichnung, Stk, Preis_Brutto) VALUES (1, 'AU', 10094, 9001, 'EF Margherita', 2, 9), (3, 'AU', 10094, NULL, 'Cola', 1, 5.5);
             INSERT INTO vars (Name, Wert) VALUES ('EF_TEST', 'alt')", daten2)
     End Sub
 
@@ -24,6 +24,26 @@ Public Class EfDemoTests
             c.Open()
             Return New MySql.Data.MySqlClient.MySqlCommand(sql, c).ExecuteScalar()
         End Using
+    End Function
+
+    ''' <summary>Runs action and closes the "Fehler" box it shows; the box's title, or Nothing when none came.</summary>
+    Private Function Meldung(action As Action) As String
+        Dim titel As String = Nothing
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Fehler")
+                                   If box Is Nothing Then Return
+                                   titel = box.Text
+                                   timer.Stop()
+                                   box.Close()
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Stop()
+        End Try
+        Return titel
     End Function
 
     <Fact>
@@ -38,18 +58,7 @@ Public Class EfDemoTests
     Public Sub FormEFShowsTheErrorWhenTheDatabaseIsDown()
         Using form As New FormEF
             form.GetType().GetField("connString", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(form, "Server=localhost; Port=1; User ID=root; Database=intrasell_daten_2")
-            Dim meldung As String = Nothing
-            Dim timer As New Timer With {.Interval = 200}
-            AddHandler timer.Tick, Sub()
-                                       Dim box = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Fehler")
-                                       If box Is Nothing Then Return
-                                       meldung = box.Text
-                                       timer.Stop()
-                                       box.Close()
-                                   End Sub
-            timer.Start()
-            form.Show()
-            Assert.Equal("Fehler", meldung)
+            Assert.Equal("Fehler", Meldung(AddressOf form.Show))
             Assert.True(form.Visible)
             Assert.Equal("Anzahl Artikel", Ctl(Of Label)(form, "lblAnzahlArtikel").Text)
         End Using
@@ -64,11 +73,15 @@ Public Class EfDemoTests
             Dim zeile = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CInt(r.Cells("ArtNrDataGridViewTextBoxColumn").Value) = 9001)
             Assert.Equal("EF Pizza", zeile.Cells("KategorieName").Value)
             Dim liste = CType(grid.DataSource, BindingSource)
-            CType(zeile.DataBoundItem, Artikel).Bezeichnung = "EF Margherita groß"
             Dim neu = CType(liste.AddNew(), Artikel)
             neu.Bezeichnung = "EF Neu"
             neu.ArtKatNr = 9001
             CType(liste.List, ComponentModel.ICancelAddNew).EndNew(liste.IndexOf(neu)) ' as the grid does when the new row is left
+            ' A name longer than the column: the database refuses it, the form says so and keeps the edits.
+            CType(zeile.DataBoundItem, Artikel).Bezeichnung = New String("x"c, 300)
+            Assert.Equal("Fehler", Meldung(AddressOf Ctl(Of Button)(form, "ButtonSave").PerformClick))
+            Assert.True(form.Visible)
+            CType(zeile.DataBoundItem, Artikel).Bezeichnung = "EF Margherita groß"
             Ctl(Of Button)(form, "ButtonSave").PerformClick()
             Assert.Equal("EF Margherita groß", Wert("SELECT Bezeichnung FROM grartikel WHERE ArtNr = 9001"))
             Assert.Equal(9001, CInt(Wert("SELECT ArtKatNr FROM grartikel WHERE Bezeichnung = 'EF Neu'")))
@@ -97,9 +110,9 @@ Public Class EfDemoTests
             Dim zeile = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) 1.Equals(r.Cells("Id").Value))
             Assert.Equal("EF Margherita", zeile.Cells("Bezeichnung").Value)
             Assert.Equal(9D, CDec(zeile.Cells("Preis_Brutto").Value))
-            Ctl(Of Button)(form, "Button1").PerformClick()
-            Ctl(Of Button)(form, "ButtonSave").PerformClick()
-            Assert.Equal("BLA", Wert("SELECT Bezeichnung FROM `buchvorgang-artikel` WHERE Typ = 'AU' AND Nummer = 10094 AND Id = 3"))
+            Ctl(Of Button)(form, "Button1").PerformClick() ' lines 1 and 3 (line 2 was deleted): the new line is 4
+            Assert.Null(Meldung(AddressOf Ctl(Of Button)(form, "ButtonSave").PerformClick))
+            Assert.Equal("BLA", Wert("SELECT Bezeichnung FROM `buchvorgang-artikel` WHERE Typ = 'AU' AND Nummer = 10094 AND Id = 4"))
         End Using
     End Sub
 

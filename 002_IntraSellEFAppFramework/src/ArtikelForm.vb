@@ -27,12 +27,15 @@ Public Class ArtikelForm
     End Sub
 
     Private Sub ButtonSpeichern_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
+        Try
 
+            context.SaveChanges
 
-        context.SaveChanges
-
-        LoadData()
-
+            LoadData()
+        Catch ex As Exception
+            ' The edits stay tracked, so they can be corrected and saved again.
+            MessageBox.Show("Ein Fehler ist passiert: " & ex.Message & vbCrLf & ex.StackTrace, "Fehler")
+        End Try
     End Sub
 
     Private Sub ButtonLade_Click(sender As Object, e As EventArgs) Handles ButtonLade.Click
@@ -42,5 +45,9 @@ Public Class ArtikelForm
         Catch ex As Exception
             MessageBox.Show("Ein Fehler ist passiert: " & ex.Message & vbCrLf & ex.StackTrace, "Fehler")
         End Try
+    End Sub
+
+    Private Sub ArtikelForm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        context.Dispose()
     End Sub
 End Class

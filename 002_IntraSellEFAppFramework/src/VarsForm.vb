@@ -18,6 +18,14 @@ Public Class VarsForm
     End Sub
 
     Private Sub BindingNavigatorSaveItem_Click2(sender As Object, e As EventArgs)
-        context.SaveChanges()
+        Try
+            context.SaveChanges()
+        Catch ex As Exception
+            MessageBox.Show("Ein Fehler ist passiert: " & ex.Message & vbCrLf & ex.StackTrace, "Fehler")
+        End Try
+    End Sub
+
+    Private Sub VarsForm_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        context.Dispose()
     End Sub
 End Class

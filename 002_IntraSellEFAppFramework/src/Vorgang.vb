@@ -28,15 +28,19 @@ Public Class Vorgang
 
     Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
         ' This one form-wide context writes every tracked edit made through the bindings.
-        context.SaveChanges()
+        Try
+            context.SaveChanges()
+        Catch ex As Exception
+            MessageBox.Show("Ein Fehler ist passiert: " & ex.Message & vbCrLf & ex.StackTrace, "Fehler")
+        End Try
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Dim newItem As New IntraSell_EF.VorgangArtikel()
 
-        ' The new Id is the current line count plus one, so three lines give Id 4.
-        newItem.Id = aktuellerVorgang.Positionen.Count + 1
+        ' The new Id follows the highest line Id, so lines 1 and 3 give Id 4.
+        newItem.Id = aktuellerVorgang.Positionen.Select(Function(p) p.Id).DefaultIfEmpty(0).Max() + 1
         newItem.Typ = aktuellerVorgang.Typ
         newItem.Nummer = aktuellerVorgang.Nummer
         newItem.ArtNr = 1
@@ -45,5 +49,9 @@ Public Class Vorgang
 
         ArtikelnBindingSource.Add(newItem)
 
+    End Sub
+
+    Private Sub Vorgang_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        context.Dispose()
     End Sub
 End Class

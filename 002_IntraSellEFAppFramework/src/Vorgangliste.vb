@@ -13,4 +13,8 @@ Public Class Vorgangliste
 
 
     End Sub
+
+    Private Sub Vorgangliste_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        context.Dispose()
+    End Sub
 End Class
