@@ -65,6 +65,14 @@ Public Class BrameVikTests
     End Sub
 
     <Fact>
+    Public Sub PopUpWithoutCommandsQueuesNothing()
+        Dim pop = New PopUp().ShowPopUp2("vip", "1", "AU", "19", "zu Fuss", Nothing, False)
+        PopUp.ShowError("vip", "2", "kaputt", Nothing)
+        Assert.Null(Tasks())
+        pop.Close()
+    End Sub
+
+    <Fact>
     Public Sub TasksRunOnceWhenDue()
         AddHandler ModuleGlobal.CommandRequestEvent, AddressOf Receive
         Try
@@ -84,11 +92,33 @@ Public Class BrameVikTests
     End Sub
 
     <Fact>
+    Public Sub TaskRunsAgainAfterItsDeleteFailed()
+        ' The tasks table is gone while the task runs, so deleting it fails; the task stays queued.
+        Dim weg As ModuleGlobal.CommandRequestEventEventHandler = Sub(cmd)
+                                                                     received.Add(cmd)
+                                                                     If received.Count = 1 Then TestDb.Exec("RENAME TABLE tasks TO tasks_weg")
+                                                                 End Sub
+        AddHandler ModuleGlobal.CommandRequestEvent, weg
+        Try
+            ModuleGlobal.RequestCommand(New IntraSellVorgangCommand With {.command = IntraSellCommands.print, .Typ = "AU", .Nummer = "3"})
+            ModuleTasks.ExecuteTasks(True)
+            TestDb.Exec("RENAME TABLE tasks_weg TO tasks")
+            ModuleTasks.ExecuteTasks(True)
+            Assert.Equal(2, received.Count)
+            Assert.Null(Tasks())
+        Finally
+            RemoveHandler ModuleGlobal.CommandRequestEvent, weg
+            TestDb.Exec("RENAME TABLE IF EXISTS tasks_weg TO tasks")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ImportCustomerCreatesThenFindsTheSameCustomer()
         Dim id = ImportKunden.ImportCustomer("tconnect", "abc", "Muster", "Max", "", "Hauptstr. 1", 40, "1010", "Wien", "+43 (0)664-123", "", "m@x.at", "", "1", "2")
         Assert.Equal(1, id)
         Assert.Equal("2", CStr(FunctionsVars.FirstRow("select Preisliste from `ofadressen-settings` where IDNR=1")))
-        Assert.Equal(id, ImportKunden.ImportCustomer("tconnect", "abc", "Muster", "Max", "", "Hauptstr. 1", 40, "1010", "Wien", "+43 0664123", "", "", "", "1", "2"))
+        ' Found again by the phone stored with brackets and dash (the mobile is another one).
+        Assert.Equal(id, ImportKunden.ImportCustomer("tconnect", "abc", "Muster", "Max", "", "Hauptstr. 1", 40, "1010", "Wien", "+43 0664123", "0699 1", "", "", "1", "2"))
         Assert.Equal(777, ImportKunden.ImportCustomer("vip", "777", "Other", "", "", "Gasse 2", 40, "1010", "Wien", "0660", "", "", "", "", "", True))
         Assert.Equal(2L, CLng(FunctionsVars.FirstRow("select count(*) from ofadressen")))
         Assert.Equal("900150983CD24FB0D6963F7D28E17F72", ImportKunden.MD5StringHash("abc"))
@@ -162,9 +192,17 @@ Public Class BrameVikTests
         Dim bmp As New Bitmap(10, 10)
         Graphics.FromImage(bmp).Clear(Color.Red)
         box.BackgroundImage = bmp
-        box.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New MouseEventArgs(MouseButtons.Left, 1, 4, 1, 0)})
+        ' A click at the box's last pixel column and row, far larger than the image.
+        Dim x = box.ClientSize.Width - 1, y = box.ClientSize.Height - 1
+        box.GetType().GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
         Assert.Equal(Color.Red.ToArgb(), palette.SelectedColor.ToArgb())
-        Assert.True(Ctl(Of Button)(palette, "ButtonFertig").Enabled)
+        Dim fertig = Ctl(Of Button)(palette, "ButtonFertig")
+        Assert.True(fertig.Enabled)
+        Dim gelesen As Color
+        AddHandler fertig.Click, Sub() gelesen = palette.SelectedColor ' the host reads the pick when Fertig is clicked
+        Click(fertig)
+        Assert.Equal(Color.Red.ToArgb(), gelesen.ToArgb())
+        Assert.False(fertig.Enabled)
     End Sub
 
     <Fact>
@@ -172,6 +210,7 @@ Public Class BrameVikTests
         Dim file = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
         Dim before = IO.File.ReadAllText(file)
         Try
+            IO.File.WriteAllText(file, before.Replace("<configuration>", "<configuration><!-- Einstellungen -->"))
             AppConfigFileSettings.UpdateAppSettings("Test.ConnectionString", "server=new")
             Assert.Contains("connectionString=""server=new""", IO.File.ReadAllText(file))
         Finally

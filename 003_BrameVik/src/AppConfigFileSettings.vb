@@ -21,8 +21,8 @@ Public Class AppConfigFileSettings
         xmlDoc.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
 
 
-        ' Each direct child of the root must be an element; an XML comment there fails the cast.
-        For Each element As XmlElement In xmlDoc.DocumentElement
+        ' Direct children of the root that are no elements, such as comments, match no name.
+        For Each element As XmlNode In xmlDoc.DocumentElement
             If element.Name = "connectionStrings" Then
 
                 For Each item As XmlNode In element.ChildNodes

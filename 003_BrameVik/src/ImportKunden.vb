@@ -42,10 +42,11 @@ Public Module ImportKunden
 
         Dim idnr As Object
         ' A match needs the same name, the same phone or mobile, and a stored address that starts
-        ' with the given one. LIKE also treats % and _ inside the inputs as wildcards.
+        ' with the given one. LIKE also treats % and _ inside the inputs as wildcards. The stored
+        ' numbers are stripped as the inputs are, since they are stored as they came.
         Dim comm As MySqlCommand = New MySqlCommand("select idnr " + _
                                                     " from ofAdressen where " +
-                                                    "Name like @Name and (Tel like @Tel or Mobil like @Mobil) and Adresse like @Adresse")
+                                                    "Name like @Name and (REGEXP_REPLACE(Tel, '[^0-9 +]', '') like @Tel or REGEXP_REPLACE(Mobil, '[^0-9 +]', '') like @Mobil) and Adresse like @Adresse")
         comm.Parameters.AddWithValue("Name", Nachname)
         ' Phone numbers are compared only after non-dialing characters are stripped.
         comm.Parameters.AddWithValue("Tel", StripTel(Tel))

@@ -101,8 +101,12 @@ Public Module ModuleTasks
 
             End If
 
-            DeleteTask(ExecutedTaskID, conn)
-            ExecutionInProcessProperty = False
+            Try
+                DeleteTask(ExecutedTaskID, conn)
+            Finally
+                ' A failed delete must not leave the flag set, or every later call stops as busy.
+                ExecutionInProcessProperty = False
+            End Try
 
         Catch ex As Exception
             WriteLog("Fehler in ExecuteTasks: " & ex.Message)

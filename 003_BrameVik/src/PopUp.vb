@@ -13,10 +13,11 @@ Public Class PopUp
 
     Public Property RequestCommands As Boolean = True
     Dim SoundPlayer As New SoundPlayer(Me)
-    Public Shared Function ShowPopUp(ExtSystem As String, ExtSystemOrderId As String, Typ As String, Nummer As String, TransportMethode As String, ExtSystemImage As Image) As PopUp
+    Public Shared Function ShowPopUp(ExtSystem As String, ExtSystemOrderId As String, Typ As String, Nummer As String, TransportMethode As String, ExtSystemImage As Image, Optional RequestCommands As Boolean = True) As PopUp
         Try
             'lets create our PopUp
             Dim tmpPop As New PopUp With {
+                .RequestCommands = RequestCommands,
                 .ControlBox = False,
                 .ExtSystem = ExtSystem + " order: " + ExtSystemOrderId,
                 .Typ = Typ,
@@ -82,7 +83,7 @@ Public Class PopUp
     Public Function ShowPopUp2(ExtSystem As String, ExtSystemOrderId As String, Typ As String, Nummer As String, TransportMethode As String, ExtSystemImage As Image, Optional RequestCommands As Boolean = True) As PopUp
         Try
             Me.RequestCommands = RequestCommands
-            Return ShowPopUp(ExtSystem, ExtSystemOrderId, Typ, Nummer, TransportMethode, ExtSystemImage)
+            Return ShowPopUp(ExtSystem, ExtSystemOrderId, Typ, Nummer, TransportMethode, ExtSystemImage, RequestCommands)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -225,8 +226,10 @@ Public Class PopUp
     Public Shared Sub ShowError(extSystem As String, ExtSystemOrderId As String, ErrorMsg As String, ExtSystemImage As Bitmap)
         Try
             'lets create our PopUp
+            ' An error has no order, so Load sends no commands.
             Dim pop As New PopUp With {
-                .ExtSystem = extSystem + " order: " + ExtSystemOrderId
+                .ExtSystem = extSystem + " order: " + ExtSystemOrderId,
+                .RequestCommands = False
             }
             pop.DisableActions()
             pop.TopMost = True

@@ -215,9 +215,8 @@ Public Module Tagesbericht
         kateg_csvTxt &= "TOTAL ; " & Format(sumTotalKateg, "N2") & "; " & vbCrLf
 
 
-        ' The name has no employee number, so reports for different employees with the same start
-        ' date replace one another.
-        Dim txtFilename = "UmsatzMitarbeiter_" & VarValue("Firma_UID") & "_" & Format(startDat, "yyyyMMdd") & ".csv"
+        ' The employee number keeps reports of different employees with the same start date apart.
+        Dim txtFilename = "UmsatzMitarbeiter_" & VarValue("Firma_UID") & "_" & mitarbeiterNr & "_" & Format(startDat, "yyyyMMdd") & ".csv"
         ' Erstellen der Datei
         IO.File.WriteAllText(txtFilename, kateg_csvTxt & vbCrLf & mwst_csvTxt & vbCrLf & zahlung_csvTxt, Text.Encoding.Unicode)
 

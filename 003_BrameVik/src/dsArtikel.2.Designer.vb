@@ -443,7 +443,8 @@ Partial Public Class dsArtikel
         Private Sub grartikelDataTable_ColumnChanging(sender As System.Object, e As System.Data.DataColumnChangeEventArgs)
             If (e.Column.ColumnName = Me.MWSTColumn.ColumnName) Then
                 Dim value As Object = e.ProposedValue
-                If Not ((value = 0) _
+                ' An empty value clears the VAT; only given values are checked.
+                If Not IsDBNull(value) AndAlso Not ((value = 0) _
                             Or ((value = 5) _
                             Or ((value = 10) _
                             Or ((value = 13) _

@@ -13,17 +13,18 @@ Public Class ucColorPalette
         Dim widthFactor As Single = 1.0F * bitMap.Width / PictureBoxPalette.ClientSize.Width
         Dim heightFactor As Single = 1.0F * bitMap.Height / PictureBoxPalette.ClientSize.Height
 
-        LabelColor.BackColor = bitMap.GetPixel(CInt(widthFactor * e.X), CInt(heightFactor * e.Y))
+        ' Rounded down: rounding to nearest reads one pixel past the image at the right or bottom edge.
+        LabelColor.BackColor = bitMap.GetPixel(CInt(Int(widthFactor * e.X)), CInt(Int(heightFactor * e.Y)))
         SelectedColor = LabelColor.BackColor
         ButtonFertig.Enabled = SelectedColor <> Nothing
 
     End Sub
 
     ''' <summary>
-    ''' Clicking Fertig clears SelectedColor and disables the button until the next palette click.
+    ''' Clicking Fertig keeps SelectedColor for the host, which reads it in its own handler of this
+    ''' click, and disables the button until the next palette click.
     ''' </summary>
     Private Sub ButtonFertig_Click(sender As Object, e As EventArgs) Handles ButtonFertig.Click
-        SelectedColor = Nothing
-        ButtonFertig.Enabled = SelectedColor <> Nothing
+        ButtonFertig.Enabled = False
     End Sub
 End Class
