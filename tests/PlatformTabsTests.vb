@@ -17,6 +17,7 @@ Public Class PlatformTabsTests
         Next
         IO.File.Delete("standin/received.jsonl")
         For Each kv In {"tconnect_POSAPI_api_url=" & Standin & "/posapi/orders/<RestaurantId>", "tconnect_POSAPI_sandbox=False",
+                        "tconnect_POSAPI_restaurant_id=1", "tconnect_POSAPI_restaurant_username=pizzeria",
                         "hungrylama_api_url=" & Standin & "/hungrylama/order", "hungrylama_restaurant_id=49",
                         "appsmart_api_url=" & Standin & "/appsmart", "appsmart_token=T1", "vip_api_url=" & Standin & "/vip"}
             settings.Write(kv.Split("="c)(0), kv.Substring(kv.IndexOf("="c) + 1))
@@ -58,11 +59,14 @@ Public Class PlatformTabsTests
         Dim posapi = Tab(Of ucLieferservice_POSAPI)("tconnect_POSAPI")
         Dim hungrylama = Tab(Of ucHungryLama)("hungrylama")
         Dim appsmart = Tab(Of ucAppSmart)("appsmart")
-        For i = 1 To 3
-            For Each plugin As InterfaceSchnittstelle In {posapi, hungrylama, appsmart}
-                If plugin.IsAktiv() Then plugin.FileImportCheck()
-            Next
-        Next
+        Dim log = TestDb.Logged(Sub()
+                                    For i = 1 To 3
+                                        For Each plugin As InterfaceSchnittstelle In {posapi, hungrylama, appsmart}
+                                            If plugin.IsAktiv() Then plugin.FileImportCheck()
+                                        Next
+                                    Next
+                                End Sub)
+        Assert.Contains(log, Function(l) l.TrimEnd().EndsWith("POSAPI call " & Standin & "/posapi/orders/1")) ' the restaurant id, not the user name
         Assert.Equal(1L, Count("tconnectposapi:orderid:901_k901"))
         Assert.Equal(1L, Count("tconnectposapi:orderid:902_k902"))
         Assert.Equal(1L, Count("hungrylama:orderid:77_k77"))
@@ -79,11 +83,12 @@ Public Class PlatformTabsTests
         Dim vip = Tab(Of ucVIP)("vip")
         IO.File.WriteAllText(folder & "\essenservice\in\bestellung.json",
             "{""orders"":[{""orderKey"":""es1"",""restaurantId"":""1"",""paymentMethod"":""Online"",""customer"":{""name"":""Berger"",""street"":""Weg"",""streetNumber"":""3"",""postalCode"":""8010"",""city"":""Graz""}," &
-            """products"":[{""id"":""11"",""count"":1,""name"":""Cola"",""price"":2.5}],""totalPrice"":2.5,""orderType"":""lieferung"",""requestedDeliveryTime"":""ASAP"",""orderDate"":""1765800000000""}]}")
+            """products"":[{""id"":""11"",""count"":1,""name"":""Cola"",""price"":2.5,""sideDishes"":[{""name"":""Zitrone"",""price"":0}]},{""id"":""12"",""count"":1,""name"":""Wasser"",""price"":0,""modifiers"":[]}],""totalPrice"":2.5,""orderType"":""lieferung"",""requestedDeliveryTime"":""ASAP"",""orderDate"":""1765800000000""}]}")
         IO.File.Copy("sample_order.xml", folder & "\vip\in\6601.xml")
         essenservice.FileImportCheck()
         vip.FileImportCheck()
         Assert.Equal(1L, Count("mjam:orderid:es1"))
+        Assert.Equal("Cola, Zitrone", CStr(TestDb.Scalar("select Bezeichnung from `buchvorgang-artikel` where Bezeichnung like @p0", "Cola%")))
         Assert.True(IO.File.Exists(folder & "\essenservice\in\bestellung.json.converted"))
         Assert.Equal(1L, Count("VIP:orderid:6601"))
         Assert.True(IO.File.Exists(folder & "\vip\ok\6601.xml"))
@@ -107,7 +112,7 @@ Public Class PlatformTabsTests
         Dim lines = Received().Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) Newtonsoft.Json.Linq.JObject.Parse(l)).ToList()
         Dim hungrylama = lines.Where(Function(l) CStr(l("path")) = "/hungrylama/order/status").Select(Function(l) Newtonsoft.Json.Linq.JObject.Parse(CStr(l("body")))).ToList()
         Assert.Equal({"confirmed_change_delivery_time", "delivered"}, hungrylama.Select(Function(b) CStr(b("status"))))
-        Assert.All(hungrylama, Sub(b) Assert.Equal("77_k77", CStr(b("id"))))
+        Assert.All(hungrylama, Sub(b) Assert.Equal("77_k77/k77", CStr(b("id")) & "/" & CStr(b("key"))))
         Dim zeit = Now.AddMinutes(45).ToUniversalTime()
         Assert.InRange(Date.Parse(CStr(hungrylama(0)("changedDeliveryTime"))).ToUniversalTime(), zeit.AddMinutes(-1), zeit.AddMinutes(1))
         Assert.StartsWith("HungryLama erfolgreich informiert", ModuleGlobal.intrasell.vorgang.GetVorgangEigenschaft("AU", "9101", "hungrylama"))

@@ -4,7 +4,8 @@ Imports TConnectSync
 Imports Xunit
 
 Public Class TConnectSyncTests
-    Private ReadOnly folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "tconnect")
+    ' The in-folder's parent starts with "in" as well, as in C:\intrasell\in.
+    Private ReadOnly folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "tconnect") & "\intrasell"
     Private ReadOnly inFolder As String = folder & "\in"
     Private ReadOnly settings As New ClassSettings
 
@@ -79,6 +80,11 @@ Public Class TConnectSyncTests
         restarted.FileImportCheck()
         Assert.True(IO.File.Exists(folder & "\ok\kaputt.xml"))
         Assert.Equal("AU", Main.ListPopUps.Single().intraSellOrder.Typ)
+
+        ' A file that is gone before it is read is reported, not thrown.
+        Main.ListErrors.Clear()
+        Call New ExtractVorgangTConnect().LoadFile(inFolder & "\weg.xml", "tconnect", restarted, False)
+        Assert.Contains("weg.xml", Main.ListErrors.Single())
     End Sub
 
     <Fact>
@@ -117,6 +123,7 @@ Public Class TConnectSyncTests
         Assert.Equal("true", FunctionsVars.VarValue("Online Bestellungen Lieferservice.at_autostart"))
         Dim again As New ucMjam
         again.Lade()
+        Assert.True(IO.Directory.Exists(folder & "\mjam\nok"))
         Assert.Equal("3", Ctl(Of TextBox)(again, "TextBoxTage").Text)
         Assert.True(again.IsAktiv())
         Click(Ctl(Of CheckBox)(again, "CheckBoxMjam"))

@@ -15,6 +15,7 @@ Public Class ErrorMailer
         Dim client As New ServiceSMSClient()
         client.Endpoint.Address = New EndpointAddress("http://www.errormail.example/ServiceSMS/ServiceSMS.svc")
         Dim resp = client.Send(nachricht)
+        client.Close()
         ' Returns only the SendEmailOK flag from the service's reply object. A failed call throws
         ' to the caller.
         Return resp.SendEmailOK

@@ -102,7 +102,7 @@ Public Class ClassEssenserviceToLieferservice
 
                     Dim sideDishes As String = ""
 
-                    If produkt("modifiers") IsNot Nothing Then
+                    If produkt("sideDishes") IsNot Nothing Then
                         For Each sideDish As JToken In produkt("sideDishes")
 
                             Dim sideDishTemp As String = "  <sidedish>

@@ -7,6 +7,7 @@ Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 Imports System.Xml
 Imports System.Xml.Serialization
+Imports System.Text.RegularExpressions
 Imports TConnectSync.ServiceTConnect
 
 Public Class ExtractVorgangTConnect
@@ -116,7 +117,11 @@ Public Class ExtractVorgangTConnect
             errorThunderbirdmail &= system & "-> ERROR:" & logMsg
             errorThunderbirdmail &= system & "-> ERROR:" & ex.Message
             errorThunderbirdmail &= system & "-> ERROR:" & ex.StackTrace
-            errorThunderbirdmail &= system & "-> ERROR:" & File.ReadAllText(filename)
+            ' A file that is missing or locked cannot be read here either; the report goes on without it.
+            Try
+                errorThunderbirdmail &= system & "-> ERROR:" & File.ReadAllText(filename)
+            Catch ex2 As Exception
+            End Try
             If Not ex.InnerException Is Nothing Then
                 errorThunderbirdmail &= system & "-> ERROR:" & ex.InnerException.Message
                 errorThunderbirdmail &= system & "-> ERROR:" & ex.InnerException.StackTrace
@@ -140,7 +145,8 @@ Public Class ExtractVorgangTConnect
                 ' If a nok file with that name already exists, the move throws, and the file stays
                 ' in the inbox.
                 File.Move(filename, filename.Replace("\in\", "\nok\"))
-                File.Delete(filename)
+                ' Without an "in" folder the target is the file itself, which must not be deleted.
+                If filename.Contains("\in\") Then File.Delete(filename)
             Catch ex2 As Exception
                 IntraSell_DLL.ModuleLog.WriteLog(system & "-> ERROR:" & ex2.Message)
             End Try
@@ -153,10 +159,10 @@ Public Class ExtractVorgangTConnect
     Private Sub CreateSourceMoveDirectories(filePath As String)
 
         Dim dirName = Path.GetDirectoryName(filePath)
-        ' For example, "C:\x\in" becomes "C:\x\ok".
-        Dim dirNameOk As String = dirName.Replace("\in", "\ok")
+        ' For example, "C:\x\in" becomes "C:\x\ok"; only a whole "in" folder is swapped, not "C:\intrasell".
+        Dim dirNameOk As String = Regex.Replace(dirName, "\\in(?=\\|$)", "\ok")
         If Directory.Exists(dirNameOk) = False Then Directory.CreateDirectory(dirNameOk)
-        Dim dirNameNok As String = dirName.Replace("\in", "\nok")
+        Dim dirNameNok As String = Regex.Replace(dirName, "\\in(?=\\|$)", "\nok")
         If Directory.Exists(dirNameNok) = False Then Directory.CreateDirectory(dirNameNok)
     End Sub
 End Class

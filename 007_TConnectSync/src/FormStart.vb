@@ -53,14 +53,16 @@ Public Class FormStart
                 End Try
 
                 Dim x As PopUp = PopUp.ShowPopUp(quelle, vrg.Woher, vrg.Typ, vrg.Nummer, vrg.TransportMethode & " " & zustellzeit, icon)
-                ' Removed only after the pop-up was shown, so if ShowPopUp fails the order stays
-                ' queued for the next tick.
+                ' Removed once its pop-up was asked for. ShowPopUp reports its own failures as
+                ' Nothing; an order whose pop-up throws here is dropped below, so it cannot block the
+                ' orders behind it.
                 ListPopUps.RemoveAt(0)
             End If
 
         Catch ex As Exception
             LabelLastUIUpdate.Text = ex.Message
             LabelLastUIUpdate.ForeColor = Drawing.Color.Red
+            If ListPopUps.Count > 0 Then ListPopUps.RemoveAt(0)
         End Try
     End Sub
 
@@ -253,6 +255,9 @@ Public Class FormStart
         Dim Process = Diagnostics.Process.GetProcessesByName("TConnectSync")
 
         For Each myProcess In Process
+
+            ' This instance asks the question and starts the second one, so it does not end itself.
+            If myProcess.Id = Diagnostics.Process.GetCurrentProcess().Id Then Continue For
 
             ' Kill raises these when the process has already exited or cannot be ended. The loop
             ' then goes on with the next process.

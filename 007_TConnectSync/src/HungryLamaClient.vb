@@ -66,7 +66,8 @@ Public Class HungryLamaClient
 
         msg = msg.Replace("@id", orderStatus.id)
         msg = msg.Replace("@status", orderStatus.status)
-        msg = msg.Replace("@text", orderStatus.text)
+        msg = msg.Replace("@key", orderStatus.key)
+        msg = msg.Replace("@text", Web.HttpUtility.JavaScriptStringEncode(orderStatus.text))
         msg = msg.Replace("@changedDeliveryTime", orderStatus.changedDeliveryTime)
 
         Return msg
@@ -116,7 +117,7 @@ Public Class HungryLamaClient
     Public Async Function GetOrderAsFileAsync(sandbox As Boolean) As Task(Of String)
         Dim orderString As String = Await GetOrdersAsync(GetConnectionSettings(sandbox))
 
-        If orderString.Contains("") Then
+        If orderString <> "" Then
             File.WriteAllText("hungrylama_tmp.json", orderString)
             Return "hungrylama_tmp.json"
 

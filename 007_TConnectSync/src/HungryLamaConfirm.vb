@@ -11,7 +11,7 @@ Public Class HungryLamaConfirm
         ModuleLog.WriteLog("HungryLama SendOrderZustellzeit orderID: " & orderID & " Info: " & info)
         Dim minuten As Integer = If(IsNumeric(info), CInt(info), 0)
         Dim timeStr As String = Format(Now.AddMinutes(minuten).ToUniversalTime, "yyyy-MM-ddTHH:mm:ss+00:00")
-        Dim msg As New HungryLamaOrderStatusMessage With {.id = orderID, .status = HungryLamaOrderStatus.confirmed_change_delivery_time,
+        Dim msg As New HungryLamaOrderStatusMessage With {.id = orderID, .key = OrderKey(orderID), .status = HungryLamaOrderStatus.confirmed_change_delivery_time,
                                                           .changedDeliveryTime = timeStr, .text = "Zustellzeit bestätigt " & timeStr}
         If Not IsNumeric(info) Then msg.text = "Zustellung " & info
         Return CStr(client.SendOrderStatus(False, msg))
@@ -29,7 +29,12 @@ Public Class HungryLamaConfirm
             Case "storniert" : status = HungryLamaOrderStatus.error_
             Case Else : Exit Sub
         End Select
-        client.SendOrderStatus(False, New HungryLamaOrderStatusMessage With {.id = orderID, .status = status, .changedDeliveryTime = "",
+        client.SendOrderStatus(False, New HungryLamaOrderStatusMessage With {.id = orderID, .key = OrderKey(orderID), .status = status, .changedDeliveryTime = "",
                                                                              .text = "Order Status " & intraSellStatus})
     End Sub
+
+    ''' <summary>The order's key: the order ID is "id_key", as the converter names the order files.</summary>
+    Private Shared Function OrderKey(orderID As String) As String
+        Return If(orderID.Contains("_"), orderID.Substring(orderID.IndexOf("_"c) + 1), "")
+    End Function
 End Class

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Text.RegularExpressions
 Public Class NOKHandler
     Dim inFolder As String
 
@@ -8,8 +9,9 @@ Public Class NOKHandler
     Public Sub FileNOKCheck()
         If inFolder Is Nothing Then Exit Sub
         Dim inNOK As String = inFolder
-        ' Derives the failure folder from the input folder, e.g. "C:\sync\in" gives "C:\sync\nok".
-        inNOK = inNOK.Replace("\in", "\nok")
+        ' Derives the failure folder from the input folder, e.g. "C:\sync\in" gives "C:\sync\nok";
+        ' only a whole "in" folder is swapped, so "C:\intrasell\in" gives "C:\intrasell\nok".
+        inNOK = Regex.Replace(inNOK, "\\in(?=\\|$)", "\nok")
         If Not Directory.Exists(inNOK) Then Exit Sub
         Dim files = IntraSell_DLL.ModuleDOS.ListFilesInFolder(inNOK, False, "xml")
         If files Is Nothing Then Exit Sub
@@ -29,7 +31,7 @@ Public Class NOKHandler
     ''' </summary>
     Private Function NOKFilesReprocess()
         Dim inNOK As String = inFolder
-        inNOK = inNOK.Replace("\in", "\nok")
+        inNOK = Regex.Replace(inNOK, "\\in(?=\\|$)", "\nok")
         Dim files As String() = IntraSell_DLL.ModuleDOS.ListFilesInFolder(inNOK, False, "xml")
         If files IsNot Nothing Then
             For Each fileName As String In files

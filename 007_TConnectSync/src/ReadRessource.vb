@@ -10,6 +10,7 @@ Public Class ReadRessource
         Dim reader As StreamReader = New StreamReader(currentAssembly.GetManifestResourceStream(name))
 
         GetEmbeddedResource = reader.ReadToEnd()
+        reader.Close()
     End Function
 
     Public Function GetEmbeddedResource2(ByVal name As String) As String

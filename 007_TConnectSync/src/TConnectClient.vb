@@ -77,7 +77,7 @@ Public Class TconnectPOSAPIClient
         msg = msg.Replace("@id", orderStatus.id)
         msg = msg.Replace("@status", orderStatus.status)
         msg = msg.Replace("@key", orderStatus.key)
-        msg = msg.Replace("@text", orderStatus.text)
+        msg = msg.Replace("@text", Web.HttpUtility.JavaScriptStringEncode(orderStatus.text))
         msg = msg.Replace("@changedDeliveryTime", orderStatus.changedDeliveryTime)
         Return msg
     End Function
@@ -108,7 +108,7 @@ Public Class TconnectPOSAPIClient
             oWStream = objWebClient.OpenWrite(settings.StatusUrl)
 
 
-            Dim oBytes = Encoding.ASCII.GetBytes(msg)
+            Dim oBytes = Encoding.UTF8.GetBytes(msg)
 
             oWStream.Write(oBytes, 0, oBytes.Length)
             oWStream.Close()
@@ -124,7 +124,7 @@ Public Class TconnectPOSAPIClient
     Private Async Function GetOrdersAsync(settings As TakeawaySettings) As Task(Of String)
         Dim objWebClient = GetWebClient(settings)
         Dim url = settings.OrdersUrl
-        url = url.Replace("<RestaurantId>", settings.username)
+        url = url.Replace("<RestaurantId>", settings.restaurantid)
 
         ModuleLog.WriteLog("Lieferservice POSAPI call " + url)
 
@@ -136,7 +136,7 @@ Public Class TconnectPOSAPIClient
     Public Async Function GetOrderAsFileAsync(sandbox As Boolean) As Task(Of String)
 
         Dim response = Await GetOrdersAsync(GetConnectionSettings(sandbox))
-        If response.Contains("") Then
+        If response <> "" Then
             System.IO.File.WriteAllText("tconnect_tmp.json", response)
             Return "tconnect_tmp.json"
         End If

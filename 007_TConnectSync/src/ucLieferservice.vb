@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Text.RegularExpressions
 Imports IntraSell_DLL
 
 ''' <summary>
@@ -70,7 +71,7 @@ Public Class ucLieferservice
         Dim folderIn = settings.Read(Key("in"))
         TextBoxFolderIn.Text = folderIn
         If String.IsNullOrEmpty(folderIn) Then Exit Sub
-        For Each ordner In {folderIn, folderIn.Replace("\in", "\ok"), folderIn.Replace("\in", "\nok")}
+        For Each ordner In {folderIn, Regex.Replace(folderIn, "\\in(?=\\|$)", "\ok"), Regex.Replace(folderIn, "\\in(?=\\|$)", "\nok")}
             Directory.CreateDirectory(ordner)
         Next
     End Sub

@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.IO
+Imports System.Text.RegularExpressions
 Imports IntraSell_DLL
 Imports BrameVik.ModuleLog
 Imports BrameVik.ModuleMessages
@@ -101,14 +102,14 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
                     Directory.CreateDirectory(mjam_in)
                 End If
 
-                ' Only the "\in" folder is swapped, e.g. "c:\mjam\in\" becomes "c:\mjam\ok\" here and
-                ' "c:\mjam\nok\" below.
-                If Not Directory.Exists(mjam_in.Replace("\in", "\ok")) Then
-                    Directory.CreateDirectory(mjam_in.Replace("\in", "\ok"))
+                ' Only the whole "in" folder is swapped, e.g. "c:\intrasell\in\" becomes "c:\intrasell\ok\"
+                ' here and "c:\intrasell\nok\" below.
+                If Not Directory.Exists(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\ok")) Then
+                    Directory.CreateDirectory(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\ok"))
                 End If
 
-                If Not Directory.Exists(mjam_in.Replace("\in", "\nok")) Then
-                    Directory.CreateDirectory(mjam_in.Replace("\in", "\nok"))
+                If Not Directory.Exists(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\nok")) Then
+                    Directory.CreateDirectory(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\nok"))
                 End If
 
 
