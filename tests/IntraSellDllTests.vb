@@ -95,7 +95,19 @@ Public Class IntraSellDllTests
         Dim printer As New ClassPrinter()
         printer.PrinterTest()
         Assert.Contains("Hello World!", IO.File.ReadAllText(spool))
+        ' With hardware config 3 the drawer command goes to the configured port (PRINT_PORT, by default lpt3).
+        Dim port = IO.Path.GetFullPath("print.lpt3.spool")
+        IO.File.Delete(port)
+        Call New Kassa3().OpenKassa()
+        Assert.Contains(Chr(27) & "p0" & Chr(27) & "p1", IO.File.ReadAllText(port))
     End Sub
+
+    Private Class Kassa3
+        Inherits ClassPrinter
+        Public Sub New()
+            HW_CONFIG = HW_CONFIG_3
+        End Sub
+    End Class
 
     <Fact>
     Public Sub LizenzToJson()

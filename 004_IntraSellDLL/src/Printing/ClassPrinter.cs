@@ -210,7 +210,7 @@ namespace IntraSell_DLL.Printing
                     }
                 }
                 reader.Close();
-                if (text == null)
+                if (text == "")
                 {
                     text = "-\r\n";
                 }
@@ -306,7 +306,8 @@ namespace IntraSell_DLL.Printing
         {
             Thread.Sleep(0x3e8);
             this.WriteFile(PRINT_FILENAME_OPENCASSA, "\x001bp0\x001bp1");
-            Interaction.Shell("print " + PRINT_FILENAME_OPENCASSA, AppWinStyle.Hide, false, -1);
+            // PrintFile sends it to the configured port with hardware config 3 or 4, where the drawer hangs.
+            this.PrintFile(PRINT_FILENAME_OPENCASSA);
         }
 
         public void PrintImageTest()
@@ -357,6 +358,7 @@ namespace IntraSell_DLL.Printing
                     content = content + Conversions.ToString(Strings.Chr(byteValue));
                 }
             }
+            bitmap.Dispose();
             content = content + "\x001ba1";
             content = content + "\x001d/0";
             this.WriteFile(PRINT_FILENAME_LOGO, content);
