@@ -34,6 +34,7 @@ Public Class MjamResourceRequestHandler : Inherits ResourceRequestHandler
 		Try
 			Dim filter As TestJsonFilter = FilterManager.GetFilter(request.Identifier.ToString)
 			If filter Is Nothing Then Return
+			FilterManager.RemoveFilter(request.Identifier.ToString)
 			' Bodies of five bytes or fewer are skipped, e.g. an empty JSON array "[]".
 			If filter.DataAll.Count > 5 Then
 				' Relative name, so the file lands in the working directory, one per request

@@ -19,6 +19,11 @@ Public Class FilterManager
 		End If
 		Return Nothing
 	End Function
+
+	''' <summary>Forgets the filter once its request is complete, so the shared list does not grow.</summary>
+	Public Shared Sub RemoveFilter(guid As String)
+		dataList.Remove(guid)
+	End Sub
 End Class
 
 
