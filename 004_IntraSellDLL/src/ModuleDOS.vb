@@ -11,5 +11,13 @@ Public Module ModuleDOS
         If folder.Contains("\") Then files = files.Select(Function(f) folder & f.Substring(folder.Length).Replace(IO.Path.DirectorySeparatorChar, "\"c)).ToArray()
         Return files.Where(Function(f) String.Equals(IO.Path.GetExtension(f).TrimStart("."c), extension, StringComparison.OrdinalIgnoreCase)).ToArray()
     End Function
+
+    ''' <summary>
+    ''' The folder beside an "in" folder: only a whole "\in" folder is swapped for "\" &amp; name, so
+    ''' "C:\intrasell\in\" gives "C:\intrasell\ok\" with "ok".
+    ''' </summary>
+    Public Function ReplaceInFolder(ByVal path As String, ByVal name As String) As String
+        Return Text.RegularExpressions.Regex.Replace(path, "\\in(?=\\|$)", "\" & name)
+    End Function
 End Module
 End Namespace

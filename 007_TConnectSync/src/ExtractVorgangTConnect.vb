@@ -7,7 +7,6 @@ Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 Imports System.Xml
 Imports System.Xml.Serialization
-Imports System.Text.RegularExpressions
 Imports TConnectSync.ServiceTConnect
 
 Public Class ExtractVorgangTConnect
@@ -160,9 +159,9 @@ Public Class ExtractVorgangTConnect
 
         Dim dirName = Path.GetDirectoryName(filePath)
         ' For example, "C:\x\in" becomes "C:\x\ok"; only a whole "in" folder is swapped, not "C:\intrasell".
-        Dim dirNameOk As String = Regex.Replace(dirName, "\\in(?=\\|$)", "\ok")
+        Dim dirNameOk As String = ModuleDOS.ReplaceInFolder(dirName, "ok")
         If Directory.Exists(dirNameOk) = False Then Directory.CreateDirectory(dirNameOk)
-        Dim dirNameNok As String = Regex.Replace(dirName, "\\in(?=\\|$)", "\nok")
+        Dim dirNameNok As String = ModuleDOS.ReplaceInFolder(dirName, "nok")
         If Directory.Exists(dirNameNok) = False Then Directory.CreateDirectory(dirNameNok)
     End Sub
 End Class

@@ -1,5 +1,4 @@
 Imports IntraSell_DLL
-Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Confirms a Lieferservice order the folder way: a confirmation file next to the tab's in-folder
@@ -9,7 +8,7 @@ Public Class LieferserviceConfirm
     Public Shared Sub SendOrderStatus(orderID As String, info As String)
         Dim inFolder = New ClassSettings().Read(Systems.tconnect.ToString & "_in")
         If inFolder Is Nothing Then Exit Sub
-        Dim outFolder = Regex.Replace(inFolder, "\\in(?=\\|$)", "\out")
+        Dim outFolder = ModuleDOS.ReplaceInFolder(inFolder, "out")
         IO.Directory.CreateDirectory(outFolder)
         Dim file = IO.Path.Combine(outFolder, orderID & ".xml")
         IO.File.WriteAllText(file, New XElement("confirmation", New XElement("orderid", orderID), New XElement("info", info),

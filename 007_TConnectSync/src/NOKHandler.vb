@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text.RegularExpressions
 Public Class NOKHandler
     Dim inFolder As String
 
@@ -11,7 +10,7 @@ Public Class NOKHandler
         Dim inNOK As String = inFolder
         ' Derives the failure folder from the input folder, e.g. "C:\sync\in" gives "C:\sync\nok";
         ' only a whole "in" folder is swapped, so "C:\intrasell\in" gives "C:\intrasell\nok".
-        inNOK = Regex.Replace(inNOK, "\\in(?=\\|$)", "\nok")
+        inNOK = IntraSell_DLL.ModuleDOS.ReplaceInFolder(inNOK, "nok")
         If Not Directory.Exists(inNOK) Then Exit Sub
         Dim files = IntraSell_DLL.ModuleDOS.ListFilesInFolder(inNOK, False, "xml")
         If files Is Nothing Then Exit Sub
@@ -31,7 +30,7 @@ Public Class NOKHandler
     ''' </summary>
     Private Function NOKFilesReprocess()
         Dim inNOK As String = inFolder
-        inNOK = Regex.Replace(inNOK, "\\in(?=\\|$)", "\nok")
+        inNOK = IntraSell_DLL.ModuleDOS.ReplaceInFolder(inNOK, "nok")
         Dim files As String() = IntraSell_DLL.ModuleDOS.ListFilesInFolder(inNOK, False, "xml")
         If files IsNot Nothing Then
             For Each fileName As String In files

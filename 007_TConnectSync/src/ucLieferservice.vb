@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Text.RegularExpressions
 Imports IntraSell_DLL
 
 ''' <summary>
@@ -71,7 +70,7 @@ Public Class ucLieferservice
         Dim folderIn = settings.Read(Key("in"))
         TextBoxFolderIn.Text = folderIn
         If String.IsNullOrEmpty(folderIn) Then Exit Sub
-        For Each ordner In {folderIn, Regex.Replace(folderIn, "\\in(?=\\|$)", "\ok"), Regex.Replace(folderIn, "\\in(?=\\|$)", "\nok")}
+        For Each ordner In {folderIn, ModuleDOS.ReplaceInFolder(folderIn, "ok"), ModuleDOS.ReplaceInFolder(folderIn, "nok")}
             Directory.CreateDirectory(ordner)
         Next
     End Sub

@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.IO
-Imports System.Text.RegularExpressions
 Imports IntraSell_DLL
 Imports BrameVik.ModuleLog
 Imports BrameVik.ModuleMessages
@@ -104,12 +103,12 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
 
                 ' Only the whole "in" folder is swapped, e.g. "c:\intrasell\in\" becomes "c:\intrasell\ok\"
                 ' here and "c:\intrasell\nok\" below.
-                If Not Directory.Exists(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\ok")) Then
-                    Directory.CreateDirectory(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\ok"))
+                If Not Directory.Exists(ModuleDOS.ReplaceInFolder(mjam_in, "ok")) Then
+                    Directory.CreateDirectory(ModuleDOS.ReplaceInFolder(mjam_in, "ok"))
                 End If
 
-                If Not Directory.Exists(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\nok")) Then
-                    Directory.CreateDirectory(Regex.Replace(mjam_in, "\\in(?=\\|$)", "\nok"))
+                If Not Directory.Exists(ModuleDOS.ReplaceInFolder(mjam_in, "nok")) Then
+                    Directory.CreateDirectory(ModuleDOS.ReplaceInFolder(mjam_in, "nok"))
                 End If
 
 
