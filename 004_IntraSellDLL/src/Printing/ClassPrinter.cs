@@ -242,6 +242,8 @@ namespace IntraSell_DLL.Printing
                 ProjectData.SetProjectError(ex);
                 Debug.WriteLine("ClassPrinter.writeFile:" + Information.Err().Description);
                 ProjectData.ClearProjectError();
+                // The caller prints the file next; an unwritten one must not be printed.
+                throw;
             }
         }
 
@@ -259,6 +261,7 @@ namespace IntraSell_DLL.Printing
                 ProjectData.SetProjectError(ex);
                 Debug.WriteLine("ClassPrinter.appendFile:" + Information.Err().Description);
                 ProjectData.ClearProjectError();
+                throw;
             }
         }
 
