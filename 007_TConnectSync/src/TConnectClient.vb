@@ -110,8 +110,11 @@ Public Class TconnectPOSAPIClient
 
             Dim oBytes = Encoding.UTF8.GetBytes(msg)
 
-            oWStream.Write(oBytes, 0, oBytes.Length)
-            oWStream.Close()
+            Try
+                oWStream.Write(oBytes, 0, oBytes.Length)
+            Finally
+                oWStream.Close()
+            End Try
 
 
             ModuleLog.WriteLog("Lieferservice POSAPI SetOrderStatus OK")
