@@ -456,13 +456,14 @@ Partial Public Class dsArtikel
 
         End Sub
 
-        Private Sub grartikelDataTable_grartikelRowDeleted(sender As System.Object, e As grartikelRowChangeEvent)
+        Private Sub grartikelDataTable_grartikelRowDeleting(sender As System.Object, e As grartikelRowChangeEvent)
             Dim result As MsgBoxResult = MsgBox("Sind Sie sicher!", MsgBoxStyle.YesNo)
             If (result = MsgBoxResult.Yes) Then
                 ' User chose Yes.
             Else
-                ' User chose No.
-                e.Row.RejectChanges()
+                ' User chose No: asked before the deletion, the exception cancels it and the row
+                ' keeps its edits (once deleted, a row's edits are gone and an added row detached).
+                Throw New Exception("Löschen abgebrochen")
             End If
         End Sub
     End Class
