@@ -18,8 +18,6 @@ Public Class MjamPortalRestarantWorker : Implements IWorker
 	Function GetRequestHandler() As IRequestHandler Implements IWorker.GetRequestHandler
 		' Responses whose URL contains "orders" go to OrderOpenWorker, which only logs the
 		' file name.
-		Dim handler = New MjamRequestHandler("orders", New OrderOpenWorker)
-
-		Return handler
+		Return New MjamRequestHandler("orders", New OrderOpenWorker)
 	End Function
 End Class

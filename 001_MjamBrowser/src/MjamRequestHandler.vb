@@ -30,10 +30,7 @@ Public Class MjamRequestHandler : Inherits RequestHandler
 		If Skip(request.Url) Then Return Nothing
 		' Only the URL is lowercased, so the filter text must be lowercase to match.
 		If request.Url.ToLower.Contains(filterJsonRequests) Then
-			Dim resourceHandler = New MjamResourceRequestHandler With {.Converter = Converter}
-
-
-			Return resourceHandler
+			Return New MjamResourceRequestHandler With {.Converter = Converter}
 		Else
 			' Nothing leaves the request to CEF's default handling.
 			Return Nothing

@@ -20,9 +20,7 @@ Public Class MjamRestaurantPartnerWorker : Implements IWorker
 
 		' Responses whose URL contains "deliveries" go to the shared converter, so
 		' SetFilterTage applies to them.
-		Dim handler = New MjamRequestHandler("deliveries", converter)
-
-		Return handler
+		Return New MjamRequestHandler("deliveries", converter)
 	End Function
 
 End Class
