@@ -10,14 +10,13 @@ Public Class VarsForm
         context.Vars.Load()
 
         ' The list passes grid adds, edits and deletes to the context for SaveChanges.
-        Dim varListe = context.Vars.Local.ToBindingList()
-        VarsBindingSource.DataSource = varListe
+        VarsBindingSource.DataSource = context.Vars.Local.ToBindingList()
 
         ParentBindingNavigator.BindingSource = VarsBindingSource
-        AddHandler BindingNavigatorSaveItem.Click, AddressOf BindingNavigatorSaveItem_Click2
+        AddHandler BindingNavigatorSaveItem.Click, AddressOf BindingNavigatorSaveItem_Click
     End Sub
 
-    Private Sub BindingNavigatorSaveItem_Click2(sender As Object, e As EventArgs)
+    Private Sub BindingNavigatorSaveItem_Click(sender As Object, e As EventArgs)
         Try
             context.SaveChanges()
         Catch ex As Exception

@@ -1,10 +1,10 @@
-Imports System.Data.Entity
+Imports Microsoft.EntityFrameworkCore
 Imports IntraSell_EF
 
 Public Class Vorgang
 
-    Dim connString As Object = My.Resources.Resources.intrasell_daten_2_ConnectionString
-    Dim context As New IntraSellContext(CStr(connString))
+    Dim connString As String = My.Resources.intrasell_daten_2_ConnectionString
+    Dim context As New IntraSellContext(connString)
     Dim aktuellerVorgang As IntraSell_EF.Vorgang
 
 

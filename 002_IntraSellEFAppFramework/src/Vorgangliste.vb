@@ -7,9 +7,7 @@ Public Class Vorgangliste
     Private Sub Vorgangliste_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' ToList runs the query once; the grid then shows this in-memory snapshot.
-        Dim ListVorgaenge = (From v In VorgangRepository.ListVorgang(context)).ToList
-
-        BindingSourceVorgaenge.DataSource = ListVorgaenge
+        BindingSourceVorgaenge.DataSource = VorgangRepository.ListVorgang(context).ToList
 
 
     End Sub
