@@ -132,15 +132,15 @@ Public Module ImportKunden
     ''' </summary>
     Private Function StripTel(numberWithStrangeChars As String) As Object
 
-        Dim nuw As String = ""
+        Dim stripped As String = ""
         For i As Integer = 0 To Len(numberWithStrangeChars) - 1
             Select Case numberWithStrangeChars.Substring(i, 1)
                 Case " ", "+", "0" To "9"
-                    nuw = nuw + numberWithStrangeChars.Substring(i, 1)
+                    stripped = stripped + numberWithStrangeChars.Substring(i, 1)
             End Select
         Next
 
-        Return nuw
+        Return stripped
 
     End Function
 

@@ -22,7 +22,7 @@ Public Module ModuleTasks
     ''' variables.
     ''' </summary>
     Dim IsSingleClientInstallation As Boolean = True
-    Dim _ExecitionInProcess As Boolean = False
+    Dim _ExecutionInProcess As Boolean = False
 
     ''' <summary>
     ''' Runs on first use of the module. It resets this host's flag in the database, even for
@@ -45,13 +45,13 @@ Public Module ModuleTasks
     Private Property ExecutionInProcessProperty
         Get
             If IsSingleClientInstallation Then
-                Return _ExecitionInProcess
+                Return _ExecutionInProcess
             Else
                 Return IntraSell_DLL.FunctionsVars.VarValue_Default(EXECUTION_IN_PROCESS, False, conn)
             End If
         End Get
         Set(ByVal value)
-            _ExecitionInProcess = value
+            _ExecutionInProcess = value
             If Not IsSingleClientInstallation Then
                 SetVarValue(EXECUTION_IN_PROCESS, CStr(value), conn)
             End If

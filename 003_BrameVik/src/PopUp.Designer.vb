@@ -27,7 +27,7 @@ Partial Class PopUp
         Me.Label1 = New System.Windows.Forms.Label()
         Me.LabelSystem = New System.Windows.Forms.Label()
         Me.LabelTypNummer = New System.Windows.Forms.Label()
-        Me.LabelZustllzeit = New System.Windows.Forms.Label()
+        Me.LabelZustellzeit = New System.Windows.Forms.Label()
         Me.cbSofortDruck = New System.Windows.Forms.CheckBox()
         Me.Button15Min = New System.Windows.Forms.Button()
         Me.Button30Min = New System.Windows.Forms.Button()
@@ -82,15 +82,15 @@ Partial Class PopUp
         Me.LabelTypNummer.TabIndex = 4
         Me.LabelTypNummer.Text = "TYP-NUMMER"
         '
-        'LabelZustllzeit
+        'LabelZustellzeit
         '
-        Me.LabelZustllzeit.AutoSize = True
-        Me.LabelZustllzeit.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabelZustllzeit.Location = New System.Drawing.Point(22, 98)
-        Me.LabelZustllzeit.Name = "LabelZustllzeit"
-        Me.LabelZustllzeit.Size = New System.Drawing.Size(61, 20)
-        Me.LabelZustllzeit.TabIndex = 35
-        Me.LabelZustllzeit.Text = "WANN"
+        Me.LabelZustellzeit.AutoSize = True
+        Me.LabelZustellzeit.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelZustellzeit.Location = New System.Drawing.Point(22, 98)
+        Me.LabelZustellzeit.Name = "LabelZustellzeit"
+        Me.LabelZustellzeit.Size = New System.Drawing.Size(61, 20)
+        Me.LabelZustellzeit.TabIndex = 35
+        Me.LabelZustellzeit.Text = "WANN"
         '
         'cbSofortDruck
         '
@@ -325,7 +325,7 @@ Partial Class PopUp
         Me.Controls.Add(Me.cbSofortAbschliessen)
         Me.Controls.Add(Me.TableLayoutPanel1)
         Me.Controls.Add(Me.cbSofortDruck)
-        Me.Controls.Add(Me.LabelZustllzeit)
+        Me.Controls.Add(Me.LabelZustellzeit)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.LabelTypNummer)
         Me.Controls.Add(Me.LabelSystem)
@@ -351,7 +351,7 @@ Partial Class PopUp
     Friend WithEvents PictureBoxSystem As PictureBox
     Friend WithEvents PictureBox1 As PictureBox
     Friend WithEvents ButtonPrint As Button
-    Friend WithEvents LabelZustllzeit As Label
+    Friend WithEvents LabelZustellzeit As Label
     Friend WithEvents cbSofortDruck As CheckBox
     Friend WithEvents Button15Min As Button
     Friend WithEvents Button30Min As Button

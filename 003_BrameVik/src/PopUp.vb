@@ -95,7 +95,7 @@ Public Class PopUp
             PictureBoxSystem.BackgroundImage = extSystemLogo
             LabelSystem.Text = ExtSystem
             LabelTypNummer.Text = Typ + "-" + Nummer
-            LabelZustllzeit.Text = Zustellzeit
+            LabelZustellzeit.Text = Zustellzeit
 
             cbPopUpSofortSchliessen.Checked = FunctionsVars.VarValue_Default("POPUP_AUTOMATISCH_SCHLIESSEN", True)
             cbPRINT_ZWEITE_RECHNUNG_FUER_ZUSTELLUNGEN.Checked = FunctionsVars.VarValue_Default("PRINT_ZWEITE_RECHNUNG_FUER_ZUSTELLUNGEN", False)
