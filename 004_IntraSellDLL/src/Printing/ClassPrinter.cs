@@ -60,7 +60,7 @@ namespace IntraSell_DLL.Printing
             PRINT_FILENAME_LOGO = (PRINTFOLDER + "Logo.POS");
             imageLogoCreatedFlag = false;
             dsUnicodeToPos = new DataSet();
-            HW_CONFIG = 1;
+            HW_CONFIG = HW_CONFIG_1;
             this.CHARMAP_POS_ = new string[] { "\x00c4", "[", "\x00d6", @"\", "\x00dc", "]", "\x00e4", "{", "\x00f6", "|", "\x00fc", "}", "\x00df", "~" };
             this.CHARMAP_POS = new string[] { "\x00c4", Conversions.ToString(Strings.Chr(0x8e)), "\x00d6", Conversions.ToString(Strings.Chr(0x99)), "\x00dc", Conversions.ToString(Strings.Chr(0x9a)), "\x00e4", Conversions.ToString(Strings.Chr(0x84)), "\x00f6", Conversions.ToString(Strings.Chr(0x94)), "\x00fc", Conversions.ToString(Strings.Chr(0x81)), "\x00df", Conversions.ToString(Strings.Chr(0x9f)) };
         }
@@ -73,7 +73,7 @@ namespace IntraSell_DLL.Printing
             PRINT_FILENAME_LOGO = (PRINTFOLDER + "Logo.POS");
             imageLogoCreatedFlag = false;
             dsUnicodeToPos = new DataSet();
-            HW_CONFIG = 1;
+            HW_CONFIG = HW_CONFIG_1;
             this.CHARMAP_POS_ = new string[] { "\x00c4", "[", "\x00d6", @"\", "\x00dc", "]", "\x00e4", "{", "\x00f6", "|", "\x00fc", "}", "\x00df", "~" };
             this.CHARMAP_POS = new string[] { "\x00c4", Conversions.ToString(Strings.Chr(0x8e)), "\x00d6", Conversions.ToString(Strings.Chr(0x99)), "\x00dc", Conversions.ToString(Strings.Chr(0x9a)), "\x00e4", Conversions.ToString(Strings.Chr(0x84)), "\x00f6", Conversions.ToString(Strings.Chr(0x94)), "\x00fc", Conversions.ToString(Strings.Chr(0x81)), "\x00df", Conversions.ToString(Strings.Chr(0x9f)) };
             this.connString = cString;
@@ -90,7 +90,7 @@ namespace IntraSell_DLL.Printing
             PRINT_FILENAME_LOGO = (PRINTFOLDER + "Logo.POS");
             imageLogoCreatedFlag = false;
             dsUnicodeToPos = new DataSet();
-            HW_CONFIG = 1;
+            HW_CONFIG = HW_CONFIG_1;
             this.CHARMAP_POS_ = new string[] { "\x00c4", "[", "\x00d6", @"\", "\x00dc", "]", "\x00e4", "{", "\x00f6", "|", "\x00fc", "}", "\x00df", "~" };
             this.CHARMAP_POS = new string[] { "\x00c4", Conversions.ToString(Strings.Chr(0x8e)), "\x00d6", Conversions.ToString(Strings.Chr(0x99)), "\x00dc", Conversions.ToString(Strings.Chr(0x9a)), "\x00e4", Conversions.ToString(Strings.Chr(0x84)), "\x00f6", Conversions.ToString(Strings.Chr(0x94)), "\x00fc", Conversions.ToString(Strings.Chr(0x81)), "\x00df", Conversions.ToString(Strings.Chr(0x9f)) };
             this.connString = cString;
@@ -112,17 +112,15 @@ namespace IntraSell_DLL.Printing
 
         public void PrintFile(string filename)
         {
-            if ((this.HW_CONFIG == 3) | (this.HW_CONFIG == 4))
+            if ((this.HW_CONFIG == HW_CONFIG_3) | (this.HW_CONFIG == HW_CONFIG_4))
             {
                 string port = "/d:lpt3";
                 try
                 {
                     port = FunctionsVars.VarValue_Default("PRINT_PORT", "/d:lpt3");
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
-                    ProjectData.SetProjectError(ex);
-                    ProjectData.ClearProjectError();
                 }
                 Interaction.Shell("print " + port + " " + filename, AppWinStyle.Hide, true, PRINTER_TIMEOUT);
             }
@@ -180,9 +178,7 @@ namespace IntraSell_DLL.Printing
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                Debug.Write("ClassPrinter.center: error in Ticket center :" + Information.Err().Description);
-                ProjectData.ClearProjectError();
+                Debug.Write("ClassPrinter.center: error in Ticket center :" + ex.Message);
                 return s;
             }
         }
@@ -202,11 +198,9 @@ namespace IntraSell_DLL.Printing
                     {
                         text = text + Conversions.ToString(reader[0]) + LF;
                     }
-                    catch (Exception ex)
+                    catch (Exception)
                     {
-                        ProjectData.SetProjectError(ex);
                         text = text + "?\r\n";
-                        ProjectData.ClearProjectError();
                     }
                 }
                 reader.Close();
@@ -218,11 +212,9 @@ namespace IntraSell_DLL.Printing
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                Interaction.MsgBox(Information.Err().Description, MsgBoxStyle.Exclamation, null);
-                Debug.WriteLine("ClassPrinter.sqlToText: " + Information.Err().Description);
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Exclamation, null);
+                Debug.WriteLine("ClassPrinter.sqlToText: " + ex.Message);
                 Debug.WriteLine("ClassPrinter.sqlToText SQL: " + sql);
-                ProjectData.ClearProjectError();
             }
             return null;
         }
@@ -239,9 +231,7 @@ namespace IntraSell_DLL.Printing
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                Debug.WriteLine("ClassPrinter.writeFile:" + Information.Err().Description);
-                ProjectData.ClearProjectError();
+                Debug.WriteLine("ClassPrinter.writeFile:" + ex.Message);
                 // The caller prints the file next; an unwritten one must not be printed.
                 throw;
             }
@@ -258,9 +248,7 @@ namespace IntraSell_DLL.Printing
             }
             catch (Exception ex)
             {
-                ProjectData.SetProjectError(ex);
-                Debug.WriteLine("ClassPrinter.appendFile:" + Information.Err().Description);
-                ProjectData.ClearProjectError();
+                Debug.WriteLine("ClassPrinter.appendFile:" + ex.Message);
                 throw;
             }
         }
@@ -278,7 +266,7 @@ namespace IntraSell_DLL.Printing
             content = content + this.ConvertUnicodeToPos(this.t("CURRENT GAME", 0)) + LF;
             content = content + this.ConvertUnicodeToPos(this.t("CASH CLOSE PREVIEW", 0)) + LF;
             content = content + "\x001d/";
-            content = (content + "\x001d") + "V\0";
+            content = content + TEAR;
             this.WriteFile(PRINT_FILENAME, content);
             Debug.Write(content);
             this.PrintFile(PRINT_FILENAME);
@@ -307,8 +295,8 @@ namespace IntraSell_DLL.Printing
 
         public void OpenKassa()
         {
-            Thread.Sleep(0x3e8);
-            this.WriteFile(PRINT_FILENAME_OPENCASSA, "\x001bp0\x001bp1");
+            Thread.Sleep(1000);
+            this.WriteFile(PRINT_FILENAME_OPENCASSA, OPEN_CASSA);
             // PrintFile sends it to the configured port with hardware config 3 or 4, where the drawer hangs.
             this.PrintFile(PRINT_FILENAME_OPENCASSA);
         }
@@ -317,8 +305,8 @@ namespace IntraSell_DLL.Printing
         {
             short columns = 10;
             short rows = 5;
-            string content = "\x001b@";
-            content = content + "\x001d*";
+            string content = INIT;
+            content = content + LOAD_IMAGE;
             content = (content + Conversions.ToString(Strings.Chr(columns))) + Conversions.ToString(Strings.Chr(rows));
             int lastColumn = checked(columns * 8);
             for (int outerNr = 1; outerNr <= lastColumn; outerNr++)
@@ -336,10 +324,10 @@ namespace IntraSell_DLL.Printing
 
         public string LoadImageToPOSPrinter(Image img, bool printFileImmediately = true)
         {
-            int widthBytes = checked((int)Math.Round(Math.Round((double)(((double)img.Width) / 8.0), 0)));
-            int heightBytes = checked((int)Math.Round(Math.Round((double)(((double)img.Height) / 8.0), 0)));
+            int widthBytes = checked((int)Math.Round(img.Width / 8.0));
+            int heightBytes = checked((int)Math.Round(img.Height / 8.0));
             Bitmap bitmap = new Bitmap(img);
-            string content = "\x001b@\x001d*";
+            string content = INIT + LOAD_IMAGE;
             content = (content + Conversions.ToString(Strings.Chr(widthBytes))) + Conversions.ToString(Strings.Chr(heightBytes));
             int lastColumn = checked((widthBytes * 8) - 1);
             for (int x = 0; x <= lastColumn; x++)
@@ -353,7 +341,7 @@ namespace IntraSell_DLL.Printing
                         int y = checked((row * 8) + (7 - bit));
                         if (x < bitmap.Width && y < bitmap.Height && bitmap.GetPixel(x, y).G == 0)
                         {
-                            byteValue = checked(byteValue + (int)Math.Round(Math.Pow(2.0, (double)bit)));
+                            byteValue = checked(byteValue + (int)Math.Round(Math.Pow(2.0, bit)));
                         }
                         bit++;
                     }
@@ -362,21 +350,21 @@ namespace IntraSell_DLL.Printing
                 }
             }
             bitmap.Dispose();
-            content = content + "\x001ba1";
-            content = content + "\x001d/0";
+            content = content + JUSTIFICATION_CENTER;
+            content = content + PRINT_LOADED_IMAGE;
             this.WriteFile(PRINT_FILENAME_LOGO, content);
             this.imageLogoCreatedFlag = true;
             if (printFileImmediately)
             {
                 this.PrintFile(PRINT_FILENAME_LOGO);
-                Thread.Sleep(0x3e8);
+                Thread.Sleep(1000);
             }
             return content;
         }
 
         public void PrintLoadedImage()
         {
-            string content = "\x001d/0";
+            string content = PRINT_LOADED_IMAGE;
             this.WriteFile(PRINT_FILENAME, content);
             Debug.Write(content);
             this.PrintFile(PRINT_FILENAME);
@@ -384,11 +372,7 @@ namespace IntraSell_DLL.Printing
 
         public string PrintBC(string bc)
         {
-            string str = "";
-            str = str + "\x001dH3";
-            str = str + "\x001dw\x0002";
-            string[] parts = new string[] { str, "\x001dkI", Conversions.ToString(Strings.Chr(checked(bc.Length + 2))), "{B", bc };
-            return string.Concat(parts);
+            return "\x001dH3" + "\x001dw\x0002" + "\x001dkI" + Conversions.ToString(Strings.Chr(checked(bc.Length + 2))) + "{B" + bc;
         }
     }
 }
