@@ -1,7 +1,7 @@
 Imports System.Drawing.Printing
 Public Class PrintAdresse
 
-    Private Sub Print_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub PrintAdresse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
     Public Sub Print()
