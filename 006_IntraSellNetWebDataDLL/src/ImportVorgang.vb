@@ -53,9 +53,9 @@ Public Class ImportVorgang
         Using conn = FunctionsDB.NewMySQLConn(FunctionsDB.GetConnString)
             conn.Open()
             Dim trans = conn.BeginTransaction()
-            Dim nummer = New MySqlCommand("SELECT IFNULL(MAX(Nummer), 0) + 1 FROM buchvorgang WHERE Typ=@Typ FOR UPDATE", conn, trans)
-            nummer.Parameters.AddWithValue("@Typ", TYP_AUFTRAG)
-            auftrag.Nummer = CInt(nummer.ExecuteScalar())
+            Dim nextNummer = New MySqlCommand("SELECT IFNULL(MAX(Nummer), 0) + 1 FROM buchvorgang WHERE Typ=@Typ FOR UPDATE", conn, trans)
+            nextNummer.Parameters.AddWithValue("@Typ", TYP_AUFTRAG)
+            auftrag.Nummer = CInt(nextNummer.ExecuteScalar())
 
             Dim summe As Decimal = 0
             For Each product As DataRow In ds.Tables("product").Rows
