@@ -26,8 +26,7 @@ Public Class AppSmartClient
     ''' </summary>
     Public Shared Function LoadSettings() As AppSmartSettings
         Dim settings = New ClassSettings()
-        Dim appSmartSettings = New AppSmartSettings() With {.Token = settings.Read("appsmart_token"), .Benutzer = settings.Read("appsmart_benutzer"), .Passwort = settings.Read("appsmart_passwort"), .ApiUrl = settings.Read("appsmart_api_url"), .BranchID_Optional = settings.Read("appsmart_branch")}
-        Return appSmartSettings
+        Return New AppSmartSettings() With {.Token = settings.Read("appsmart_token"), .Benutzer = settings.Read("appsmart_benutzer"), .Passwort = settings.Read("appsmart_passwort"), .ApiUrl = settings.Read("appsmart_api_url"), .BranchID_Optional = settings.Read("appsmart_branch")}
     End Function
 
     ''' <summary>
@@ -37,12 +36,12 @@ Public Class AppSmartClient
     Public Shared Sub SendOrderStatus(orderID As String, minuten As String, Optional Status As String = "NEU")
         Try
             ModuleLog.WriteLog("SendOrderStatus orderID: " & orderID & " Info: " & minuten & " Status: " & Status)
-            Dim resp As Short = 0
+            Dim minutenZahl As Short = 0
             If IsNumeric(minuten) Then
                 Try
                     ' CInt rounds, so "12.6" gives 13. A value beyond the Short range (above
                     ' 32767) fails on assignment, and the empty Catch keeps 0.
-                    resp = CInt(minuten)
+                    minutenZahl = CInt(minuten)
                 Catch ex As Exception
 
                 End Try
@@ -56,7 +55,7 @@ Public Class AppSmartClient
             Dim url As String = settings.OrderUrl + "?a=@Token&o=@OrderId&ak=@Reply&m=@Min%20Minuten&p=IntraSell"
             url = url.Replace("@Token", settings.Token)
             url = url.Replace("@OrderId", orderID)
-            url = url.Replace("@Min", CStr(resp))
+            url = url.Replace("@Min", CStr(minutenZahl))
             url = url.Replace("@Reply", "Accepted")
             ModuleLog.WriteLog("Call " & url)
             Dim s As String = clientV.DownloadString(url)

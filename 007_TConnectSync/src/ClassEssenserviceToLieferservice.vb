@@ -7,13 +7,13 @@ Imports System.Globalization
 Public Class ClassEssenserviceToLieferservice
     Implements IConverter
 
-    Private geladeneDataien As List(Of String) = New List(Of String)
+    Private geladeneDateien As List(Of String) = New List(Of String)
 
     ''' <summary>Orders whose order date is more than this many days old are left out; 0 keeps all.</summary>
     Public Property FilterTage As Integer
 
     ''' <summary>The folder is made absolute first: Mono maps backslashes consistently only in absolute paths.</summary>
-    Public Sub Convert(targetFolder As String, inputJSONFilename As String, throwErros As Boolean) Implements IConverter.Convert
+    Public Sub Convert(targetFolder As String, inputJSONFilename As String, throwErrors As Boolean) Implements IConverter.Convert
         Convert(Path.GetFullPath(targetFolder), inputJSONFilename)
     End Sub
 
@@ -21,8 +21,6 @@ Public Class ClassEssenserviceToLieferservice
         Try
 
             ModuleLog.WriteLog("Essenservice convert JSON to files in " + targetFolder)
-
-            Dim Serializer As JsonSerializer = New JsonSerializer()
 
             Dim objekt As JObject = JsonConvert.DeserializeObject(File.ReadAllText(inputJSON))
 
@@ -48,13 +46,11 @@ Public Class ClassEssenserviceToLieferservice
                     Continue For
                 End If
 
-                If geladeneDataien.Contains(zieldatei) Then
+                If geladeneDateien.Contains(zieldatei) Then
                     Continue For
                 End If
 
-                geladeneDataien.Add(zieldatei)
-
-                Dim test As JObject = order
+                geladeneDateien.Add(zieldatei)
 
                 order_template = order_template.Replace("@restaurantid", CStr(order("restaurantId")))
                 order_template = order_template.Replace("@newcustomer", "true")
@@ -183,8 +179,6 @@ Public Class ClassEssenserviceToLieferservice
                 order_template = order_template.Replace("@deliverycosts", 0)
                 order_template = order_template.Replace("@totalDiscount", CStr(order("totalDiscount")))
                 order_template = order_template.Replace("@total", CStr(order("totalPrice")))
-
-                Dim requestedDeliveryTime As JToken = order("requestedDeliveryTime")
 
                 Dim deliveryTime As DateTime = TimestampToDate(order("requestedDeliveryTime"))
                 order_template = order_template.Replace("@deliverytime", deliveryTime)

@@ -6,12 +6,12 @@ Imports System.IO
 Public Class ClassLieferserviceJSONToLieferserviceXML
 
 
-    Private geladeneDataien As List(Of String)
+    Private geladeneDateien As List(Of String)
     Private extractVorgangTConnect As ExtractVorgangTConnect
 
 
     Public Sub New()
-        geladeneDataien = New List(Of String)
+        geladeneDateien = New List(Of String)
         extractVorgangTConnect = New ExtractVorgangTConnect
     End Sub
 
@@ -22,8 +22,6 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
 
         Try
             IntraSell_DLL.ModuleLog.WriteLog("Lieferservice POSAPI convert JSON to file in " + targetFolder)
-
-            Dim serializer = New Newtonsoft.Json.JsonSerializer()
 
             ' convert whole JSON to DOM
             Dim jsonstring = File.ReadAllText(inputJSONFile)
@@ -88,8 +86,8 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
             ' file name
 
             Dim orderId As String = order("id")
-            Dim restaurantId As String = order("orderKey")
-            orderId = orderId & "_" & restaurantId
+            Dim orderKey As String = order("orderKey")
+            orderId = orderId & "_" & orderKey
             If orderId.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then
                 Throw New ArgumentException("Ungültige Auftragsnummer für Dateinamen: " & orderId)
             End If
@@ -102,12 +100,10 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
                 IntraSell_DLL.ModuleLog.WriteLog(system & " Fehler beim Erstellen der Debug Datei " & ex.Message)
             End Try
 
-            If geladeneDataien.Contains(targetfile) Then
+            If geladeneDateien.Contains(targetfile) Then
                 Return Nothing
             End If
-            geladeneDataien.Add(targetfile)
-
-            Dim json = order
+            geladeneDateien.Add(targetfile)
 
             result = result.Replace("@restaurantid", CStr(order("restaurantId")))
 
@@ -146,7 +142,6 @@ Public Class ClassLieferserviceJSONToLieferserviceXML
                 '        "remark": "ohne Käsesauce"
                 '    },
                 Dim categoryname As String = product("category")
-                Dim productname As String = product("name")
 
                 Dim productxml = "<product>
 <productid>@product_productid</productid>

@@ -7,12 +7,11 @@ Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 Imports System.Xml
 Imports System.Xml.Serialization
-Imports TConnectSync.ServiceTConnect
 
 Public Class ExtractVorgangTConnect
     Public Event NewOrderLoaded(order As ExternalOrder)
 
-    Dim geladeneDataien As New List(Of String)
+    Dim geladeneDateien As New List(Of String)
     Dim importVorgang As New ImportVorgang
 
     Public Sub LoadFile(filename As String, system As String, interfaceSchnittstelle As InterfaceSchnittstelle, rethrowException As Boolean)
@@ -49,7 +48,7 @@ Public Class ExtractVorgangTConnect
             ' Every path passed in is remembered for the life of this instance, and the list never
             ' shrinks. A repeated path is never imported again; its inbox copy is only deleted if
             ' it already sits in ok or nok.
-            If geladeneDataien.Contains(filename) Then
+            If geladeneDateien.Contains(filename) Then
                 Dim okFilepath = filename.Replace("\in\", "\ok\")
                 If File.Exists(okFilepath) Then
                     IntraSell_DLL.ModuleLog.WriteLog(system & "-> Lösche Datei " & filename & ", weil bereits in OK.")
@@ -62,7 +61,7 @@ Public Class ExtractVorgangTConnect
                 End If
                 Exit Sub
             Else
-                geladeneDataien.Add(filename)
+                geladeneDateien.Add(filename)
             End If
 
             Dim fileinfo As New FileInfo(filename)
@@ -111,27 +110,27 @@ Public Class ExtractVorgangTConnect
             Dim logMsg As String = String.Format("Datei {0} vom System {1} konnte nicht verarbeitet werden. Ursache: {2}.", filename, system, ex.Message)
             FormStart.ListErrors.Add(logMsg)
 
-            Dim errorThunderbirdmail As String = ""
+            Dim errorMail As String = ""
 
-            errorThunderbirdmail &= system & "-> ERROR:" & logMsg
-            errorThunderbirdmail &= system & "-> ERROR:" & ex.Message
-            errorThunderbirdmail &= system & "-> ERROR:" & ex.StackTrace
+            errorMail &= system & "-> ERROR:" & logMsg
+            errorMail &= system & "-> ERROR:" & ex.Message
+            errorMail &= system & "-> ERROR:" & ex.StackTrace
             ' A file that is missing or locked cannot be read here either; the report goes on without it.
             Try
-                errorThunderbirdmail &= system & "-> ERROR:" & File.ReadAllText(filename)
+                errorMail &= system & "-> ERROR:" & File.ReadAllText(filename)
             Catch ex2 As Exception
             End Try
             If Not ex.InnerException Is Nothing Then
-                errorThunderbirdmail &= system & "-> ERROR:" & ex.InnerException.Message
-                errorThunderbirdmail &= system & "-> ERROR:" & ex.InnerException.StackTrace
+                errorMail &= system & "-> ERROR:" & ex.InnerException.Message
+                errorMail &= system & "-> ERROR:" & ex.InnerException.StackTrace
             End If
-            IntraSell_DLL.ModuleLog.WriteLog(errorThunderbirdmail)
+            IntraSell_DLL.ModuleLog.WriteLog(errorMail)
 
             ' A mail failure is only logged, so the file is still moved to nok.
             Try
                 Dim kundenNotifizierung As New ServiceSMS.KundenNotifizierung()
                 kundenNotifizierung.EmailBetreff = FunctionsVars.VarValue("FIRMA") & " " & logMsg
-                kundenNotifizierung.Nachricht = errorThunderbirdmail
+                kundenNotifizierung.Nachricht = errorMail
 
                 ErrorMailer.SendSync(kundenNotifizierung)
 

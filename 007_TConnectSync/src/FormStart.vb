@@ -52,7 +52,7 @@ Public Class FormStart
                 Catch ex As Exception
                 End Try
 
-                Dim x As PopUp = PopUp.ShowPopUp(quelle, vrg.Woher, vrg.Typ, vrg.Nummer, vrg.TransportMethode & " " & zustellzeit, icon)
+                PopUp.ShowPopUp(quelle, vrg.Woher, vrg.Typ, vrg.Nummer, vrg.TransportMethode & " " & zustellzeit, icon)
                 ' Removed once its pop-up was asked for. ShowPopUp reports its own failures as
                 ' Nothing; an order whose pop-up throws here is dropped below, so it cannot block the
                 ' orders behind it.
@@ -327,7 +327,7 @@ Public Class FormStart
 
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles TimerRefresh.Tick
+    Private Sub TimerRefresh_Tick(sender As Object, e As EventArgs) Handles TimerRefresh.Tick
 
         CheckAndShowVorgang()
 

@@ -48,7 +48,7 @@ Public Class HungryLamaClient
 
         Dim webclient As WebClient = GetWebClient(settings)
 
-        Dim orderUrl = (settings.OrdersUrl)
+        Dim orderUrl = settings.OrdersUrl
 
 
         ModuleLog.WriteLog("HungryLama call " + orderUrl)
@@ -98,9 +98,9 @@ Public Class HungryLamaClient
             ModuleLog.WriteLog("HungryLama POSAPI call " + settings.StatusUrl)
             Dim stream = webclient.OpenWrite(settings.StatusUrl)
 
-            Dim bsb As Object = Encoding.UTF8.GetBytes(postData)
+            Dim bytes = Encoding.UTF8.GetBytes(postData)
 
-            stream.Write(bsb, 0, bsb.Length())
+            stream.Write(bytes, 0, bytes.Length)
             stream.Close()
 
             ModuleLog.WriteLog("HungryLama POSAPI SetOrderStatus OK")

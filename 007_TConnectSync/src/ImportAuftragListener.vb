@@ -58,7 +58,6 @@ Public Class ImportAuftragListener
         ' has an origin.
         If woher IsNot Nothing Then vorgang.SetVorgangEigenschaft(cmd.Typ, cmd.Nummer, "TConnectSync:CommandRequestHandler", cmd.Serialize)
         Dim response As String = Nothing
-        Dim VorgangInBearbeitung As New VorgangInBearbeitung(cmd.Typ, cmd.Nummer)
         Dim responseorigin As String = Nothing
         ' The origin key is the text before the first colon, e.g. woher "x:orderid:123" gives
         ' "x".

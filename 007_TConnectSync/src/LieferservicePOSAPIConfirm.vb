@@ -29,7 +29,7 @@ Public Class LieferservicePOSAPIConfirm
             lTime = lTime.AddMinutes(minuten)
             'In UTC time umrechnen
             Dim timeStr As String = Format(lTime.ToUniversalTime, "yyyy-MM-ddTHH:mm:ss+00:00")
-            Dim msg As New TConnectOrderStatusMessage() With {.id = orderIDVal, .key = orderKeyValue, .status = "confirmed_change_delivery_time", .changedDeliveryTime = timeStr, .text = "Zustellzeit bestätigt " & timeStr}
+            Dim msg As New TConnectOrderStatusMessage() With {.id = orderIDVal, .key = orderKeyValue, .status = TConnectOrderStatus.confirmed_change_delivery_time, .changedDeliveryTime = timeStr, .text = "Zustellzeit bestätigt " & timeStr}
             If Not IsNumeric(info) Then
                 msg.changedDeliveryTime = timeStr
                 msg.text = "Zustellung " & info
@@ -53,19 +53,19 @@ Public Class LieferservicePOSAPIConfirm
             ' Or evaluates both sides. That is harmless here because both are plain comparisons.
             If intraSellStatus = "NEU" Or intraSellStatus = "ausgedruckt" Then
                 '"printed"
-                msg.status = "printed"
+                msg.status = TConnectOrderStatus.printed
             ElseIf intraSellStatus = "abgeschlossen" Then
                 '"printed"
-                msg.status = "printed"
+                msg.status = TConnectOrderStatus.printed
             ElseIf intraSellStatus = "ANGENOMMEN" Then
-                msg.status = "in_delivery"
+                msg.status = TConnectOrderStatus.in_delivery
             ElseIf intraSellStatus = "KUECHE" Then
-                msg.status = "kitchen"
+                msg.status = TConnectOrderStatus.kitchen
             ElseIf intraSellStatus = "ZUGESTELLT" Then
-                msg.status = "delivered"
+                msg.status = TConnectOrderStatus.delivered
             ElseIf intraSellStatus = "storniert" Then
                 ' A cancellation is reported to the platform as "error".
-                msg.status = "error"
+                msg.status = TConnectOrderStatus.error_
             Else
                 Exit Sub
             End If
@@ -81,8 +81,8 @@ Public Class LieferservicePOSAPIConfirm
     ''' Exceptions from SetOrderStatus propagate to the callers, which log them.
     ''' </summary>
     Private Sub Send(order As TConnectOrderStatusMessage)
-        Dim isSendbox As Boolean = settings.ReadBoolean("tconnect_POSAPI_sandbox")
-        client.SetOrderStatus(isSendbox, order)
+        Dim isSandbox As Boolean = settings.ReadBoolean("tconnect_POSAPI_sandbox")
+        client.SetOrderStatus(isSandbox, order)
     End Sub
 
 End Class

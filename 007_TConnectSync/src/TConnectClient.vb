@@ -33,10 +33,6 @@ Public Class TconnectPOSAPIClient
     End Function
 
     Public Function GetWebClient(settings As TakeawaySettings) As WebClient
-        Dim key = settings.API_KEY
-        Dim url = settings.OrdersUrl
-        url = url.Replace("<RestaurantId>", settings.restaurantid)
-
         'Allowing TLS 1.2 for .net 4.0 applications
         System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 

@@ -2,10 +2,9 @@ Imports System.ComponentModel
 Imports System.IO
 Imports IntraSell_DLL
 Imports BrameVik.ModuleLog
-Imports BrameVik.ModuleMessages
+Imports IntraSell_DLL.ModuleMessages
 Imports Newtonsoft
 Imports TConnectSync.ExtractVorgangTConnect
-Imports TConnectSync.InterfaceSchnittstelle
 
 ''' <summary>
 ''' Settings panel for one delivery instance. Every settings key gets InstanzNr appended, so several
@@ -133,17 +132,16 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
     Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
 
         Try
-            Dim settings2 As New ClassSettings
-            settings2.Write("mjam_in" & InstanzNr, TextBoxFolderIn.Text)
-            settings2.Write("mjam_username" & InstanzNr, MjamUsername.Text)
-            settings2.Write("mjam_passwort" & InstanzNr, MjamPassword.Text)
+            settings.Write("mjam_in" & InstanzNr, TextBoxFolderIn.Text)
+            settings.Write("mjam_username" & InstanzNr, MjamUsername.Text)
+            settings.Write("mjam_passwort" & InstanzNr, MjamPassword.Text)
 
 
             ' Non-numeric input is not saved, so the previously stored day count stays.
             If IsNumeric(TextBoxTage.Text) Then
-                settings2.Write("mjam_tage" & InstanzNr, TextBoxTage.Text)
+                settings.Write("mjam_tage" & InstanzNr, TextBoxTage.Text)
             End If
-            settings2.Write("mjam_aktiv_restaurant_partner" & InstanzNr, CStr(cbAktivRestaurantPartner.Checked))
+            settings.Write("mjam_aktiv_restaurant_partner" & InstanzNr, CStr(cbAktivRestaurantPartner.Checked))
 
         Catch ex As Exception
             Log("Fehler in ucMjam:ButtonSave_Click")
@@ -263,10 +261,10 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
 
                 ' The folder comes from the saved settings, so a path typed but not saved is
                 ' ignored.
-                Dim JustelinPath As String = settings.Read("mjam_in" & InstanzNr)
+                Dim mjam_in As String = settings.Read("mjam_in" & InstanzNr)
 
 
-                Dim arrfiles = ModuleDOS.ListFilesInFolder(JustelinPath, False, "xml")
+                Dim arrfiles = ModuleDOS.ListFilesInFolder(mjam_in, False, "xml")
 
                 ' Nothing here means no file list came back, and then nothing is imported.
                 If arrfiles IsNot Nothing Then
@@ -324,7 +322,7 @@ Public Class ucMjam : Implements InterfaceSchnittstelle
 
     End Sub
 
-    Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelMjamOnline.LinkClicked
+    Private Sub LinkLabelMjamOnline_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabelMjamOnline.LinkClicked
 
         Try
             Process.Start("https://pos.9cookies.com/login")
